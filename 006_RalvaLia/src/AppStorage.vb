@@ -1,0 +1,126 @@
+Module AppStorage
+    Private rootdest As String
+    Public AppFolder, SettingsFolder As String
+    Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+    Private Declare Function GetDesktopWindow Lib "user32" Alias "GetDesktopWindow" () As Long
+    Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+    Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
+    Private Declare Function GetPrivateProfileSectionNames Lib "kernel32.dll" Alias "GetPrivateProfileSectionNamesA" (ByVal lpszReturnBuffer() As Byte, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+    Public UseUserDataFolder As Boolean = True
+
+    ''' <summary>
+    ''' Sets up the folders and returns the INI path; every INI call uses the path stored here, so
+    ''' this must run first.
+    ''' </summary>
+    Public Function InitializePaths() As String
+        ' Any failing step, such as a folder that cannot be made, is skipped and the rest still
+        ' runs.
+        On Error Resume Next
+        Dim my_root As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+        ' Adds the trailing backslash so the folder names below join onto it.
+        If my_root.Substring(my_root.Length - 1, 1) <> "\" Then my_root = my_root & "\"
+        If DirectoryExists(my_root) Then
+            AppFolder = my_root
+            AppFolder = AppFolder & "RalvaLia"
+            If Not DirectoryExists(AppFolder) Then MkDir(AppFolder)
+            SettingsFolder = AppFolder
+            If Not DirectoryExists(SettingsFolder) Then MkDir(SettingsFolder)
+            ' SettingsFolder becomes the temp subfolder of AppFolder, not the folder holding
+            ' Settings.ini.
+            SettingsFolder = SettingsFolder & "\temp"
+            If Not DirectoryExists(SettingsFolder) Then MkDir(SettingsFolder)
+            my_root = my_root & "RalvaLia"
+            If Not DirectoryExists(my_root) Then MkDir(my_root)
+            my_root = my_root & "\Settings.ini"
+        Else
+            AppFolder = System.Windows.Forms.Application.StartupPath
+            If AppFolder.Substring(AppFolder.Length - 1, 1) <> "\" Then AppFolder &= "\"
+            SettingsFolder = AppFolder
+            my_root = System.Windows.Forms.Application.StartupPath & "\Bin\Settings.ini"
+        End If
+        rootdest = my_root
+        Return my_root
+    End Function
+
+    Public Sub DeleteIniFile()
+        Kill(rootdest)
+    End Sub
+
+    Public Function DirectoryExists(ByVal path As String) As Boolean
+        Dim dInfo As New System.IO.DirectoryInfo(path)
+        Return dInfo.Exists
+    End Function
+
+    Public Function FileExists(ByVal path As String) As Boolean
+        Dim iSize As Long
+        On Error Resume Next
+        iSize = FileLen(path)
+        ' FileLen raises an error for a missing file, so a zero error number means it exists.
+        FileExists = (Err.Number <= 0)
+        On Error GoTo 0
+    End Function
+
+    Public Function RunShellCommand(ByVal section As String, ByVal key As String, ByVal value As String) As Long
+        Return ShellExecute(0, "EDIT", section, String.Empty, key, 1)
+    End Function
+
+    Public Function ReadIniValue(ByVal section As String, ByVal key As String) As String
+        Dim sData As String = String.Empty
+
+        Try
+            Dim nCount As Integer
+            Dim RetStr As New System.Text.StringBuilder(32768)
+
+            ' The empty default makes a missing section or key read back as an empty string.
+            nCount = GetPrivateProfileString(section, key, sData, RetStr, 32768, rootdest)
+
+            Return RetStr.ToString()
+        Catch
+            Return sData
+        End Try
+    End Function
+    Public Function WriteIniValue(ByVal section As String, ByVal key As String, ByVal value As String) As Object
+        WriteIniValue = WritePrivateProfileString(section, key, value, rootdest)
+    End Function
+    Public Function DeleteIniKey(ByVal section As String, ByVal key As String) As Object
+        Dim value As String
+        value = Nothing
+        ' Passing Nothing as the value makes the API remove the key instead of writing it.
+        DeleteIniKey = WritePrivateProfileString(section, key, value, rootdest)
+    End Function
+
+    Public Function ReadIniSectionNames() As System.Collections.ArrayList
+        Dim chi As New System.Collections.ArrayList
+        Dim DWord As Integer
+        Dim Temp() As Byte
+        Dim ASCI As System.Text.ASCIIEncoding
+        Dim Data As String
+
+        Temp = New Byte(32768) {}
+        Dim i0 As Integer = 0
+        Try
+            DWord = GetPrivateProfileSectionNames(Temp, 32768, rootdest)
+        Catch
+            Return chi
+        End Try
+        ASCI = New System.Text.ASCIIEncoding
+        ' Zero means no sections or no readable file, which gives an empty list.
+        If DWord > 0 Then
+            Data = ASCI.GetString(Temp)
+            DWord = 0
+            i0 = -1
+            Do
+                ' Names are each ended by a null, and a second null in a row closes the list.
+                DWord = Data.IndexOf(vbNullChar, i0 + 1)
+                If DWord - i0 = 1 Then Exit Do
+                If DWord = -1 Then Exit Do
+                Try
+                    chi.Add(Data.Substring(i0 + 1, DWord - i0))
+                Catch
+                End Try
+                i0 = DWord
+            Loop
+        End If
+        ReadIniSectionNames = chi
+    End Function
+End Module

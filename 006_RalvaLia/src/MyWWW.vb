@@ -1,0 +1,208 @@
+Imports System.Threading
+
+Public Class ConverterLocator
+    Private myConverter As avLib.converter
+    Private myDecoderManagerThread As System.Threading.Thread
+
+    Public Sub UseConverterFile(ByVal filenameIn As String)
+        If System.IO.File.Exists(filenameIn) = True Then
+            Dim initResult As Long = 0
+            Dim initInfo As Long = 0
+            myConverter = New avLib.converter
+            myConverter.init(filenameIn, initResult, initInfo)
+            myConverter.unloadBass()
+
+            If initResult > -1 Then
+                AppState.SavePath = filenameIn
+                AppState.IsBusy = True
+            Else
+                AppState.SavePath = String.Empty
+                AppState.IsBusy = False
+            End If
+        End If
+    End Sub
+
+    Private Sub searchConverter()
+        Dim path As String
+        path = Environment.GetFolderPath(Environment.SpecialFolder.System)
+        If Right(path, 1) <> "\" Then
+            path = path & "\"
+        End If
+
+        path = path & "converter.exe"
+
+
+        If System.IO.File.Exists(path) = True Then 'moze byc w windows explorer
+            Dim initResult As Long = 0
+            Dim initInfo As Long = 0
+            myConverter = New avLib.converter
+            myConverter.init(path, initResult, initInfo)
+            myConverter.unloadBass()
+
+            If initResult > -1 Then
+                AppState.SavePath = path
+                AppState.IsBusy = True
+            End If
+        Else
+            path = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) 'program files moze jest tutaj
+            If Right(path, 1) <> "\" Then
+                path = path & "\"
+            End If
+
+            Dim directoryInfo As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(path)
+            For Each fileInfo As System.IO.FileInfo In directoryInfo.GetFiles()
+                If fileInfo.Name.ToLower = "converter.exe" Then
+                    AppState.SavePath = fileInfo.FullName
+                    AppState.IsBusy = True
+                End If
+            Next
+
+
+            For Each di As System.IO.DirectoryInfo In directoryInfo.GetDirectories()
+                searchConverterInner(di.FullName)
+                If AppState.IsBusy = True Then
+                    Exit For
+                End If
+            Next
+
+        End If
+
+        'zczytaj czy istnieje sprawdz czy dziala
+        Dim a1 As Long = 0
+        Dim b1 As Long = 0
+        myConverter = New avLib.converter
+        myConverter.init(AppState.SavePath, a1, b1)
+        myConverter.unloadBass()
+
+        If a1 > -1 Then
+            Try
+                IO.File.Copy(AppState.SavePath, AppStorage.AppFolder & "converter.exe", True)
+                AppState.SavePath = AppStorage.AppFolder & "converter.exe"
+            Catch ex As Exception
+
+            End Try
+        End If
+    End Sub
+
+    Public Sub StartSearch()
+        myDecoderManagerThread = New System.Threading.Thread(AddressOf searchConverter)
+        myDecoderManagerThread.Name = "Decoder Search Thread" 'nazwa dla tego watku
+        myDecoderManagerThread.Start()
+    End Sub
+
+    Private Sub searchConverterInner(ByVal StringidirectoryPath As String)
+        Try
+            Dim directoryInfo As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(StringidirectoryPath)
+            For Each fileInfo As System.IO.FileInfo In directoryInfo.GetFiles()
+                If fileInfo.Name.ToLower = "converter.exe" Then
+                    AppState.SavePath = fileInfo.FullName
+                    AppState.IsBusy = True
+                End If
+            Next
+
+            If AppState.IsBusy = True Then
+                Exit Sub
+            End If
+
+            Dim directory As System.IO.DirectoryInfo
+            Dim directoryInfoArray As System.IO.DirectoryInfo() = directoryInfo.GetDirectories()
+            For Each directory In directoryInfoArray
+                searchConverterInner(directory.FullName)
+            Next
+
+            If AppState.IsBusy = True Then
+                Exit Sub
+            End If
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+End Class
+
+Public Class NotificationSlot
+    Public _isActive As Boolean = False
+    Public _left As Long
+    Public _top As Long
+    Private gl_notificationFrm As RalvaLia.notificationFrm
+
+    Public Sub Show(ByVal Ptitle As String, ByVal PmMessage As String, ByVal PTimeAlive As Long, ByVal Pmode As Long, ByVal Preference As NotificationManager, ByVal index As Integer, ByVal left As Integer, ByVal top As Integer, ByRef PtableElement As DownloadTask)
+        gl_notificationFrm = New RalvaLia.notificationFrm
+        gl_notificationFrm.mTitle = Ptitle
+        gl_notificationFrm.mMessage = PmMessage
+        gl_notificationFrm.TimeAlive = PTimeAlive
+        gl_notificationFrm.mode = Pmode
+        gl_notificationFrm.setReference(Preference)
+        gl_notificationFrm.setElement(PtableElement)
+        gl_notificationFrm.setIndex(index)
+        _isActive = True
+        gl_notificationFrm.Left = left
+        gl_notificationFrm.Top = top
+
+        _left = left
+        _top = top
+
+        gl_notificationFrm.Show()
+    End Sub
+
+    Public Sub SetTop(ByVal top2 As Long)
+        _top = top2
+        gl_notificationFrm.Top = top2
+    End Sub
+
+
+End Class
+
+Public Class NotificationManager
+    Private mynotifications() As NotificationSlot
+    Private currentCountOfNotifications As Long = 0
+    Private maxCountOfNotifications As Long
+
+    Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+
+    Public Sub ResetSlots()
+        ReDim Me.mynotifications(currentCountOfNotifications)
+    End Sub
+
+    Public Sub DeactivateSlot(ByVal index As Integer)
+        mynotifications(index)._isActive = False
+    End Sub
+
+
+    Public Sub ShowNotification(ByVal Ptitle As String, ByVal PmMessage As String, ByVal PTimeAlive As Long, ByVal Pmode As Long, ByRef PtableElement As DownloadTask)
+        If AppStorage.UseUserDataFolder = False Then Exit Sub
+
+        'sprawdz czy jakies okno jest gdzies doallnie
+        Dim doesAnyOBjectsAlive As Boolean = False
+        For i As Integer = 0 To currentCountOfNotifications - 1
+            If mynotifications(i)._isActive = True Then
+                doesAnyOBjectsAlive = True
+            End If
+        Next
+
+        If Not doesAnyOBjectsAlive Then 'gdy zadne nie istnieje
+            ReDim Me.mynotifications(0)
+            currentCountOfNotifications = 0
+        End If
+
+        ReDim Preserve Me.mynotifications(currentCountOfNotifications)
+        Me.mynotifications(currentCountOfNotifications) = New NotificationSlot
+
+        Dim upper As Long = 0
+        upper = My.Computer.Screen.WorkingArea.Bottom
+
+        For i As Integer = 0 To currentCountOfNotifications - 1
+            If mynotifications(i)._isActive = True Then 'zmien aby kazdy z nich zawsze byl na gorze
+
+                mynotifications(i).SetTop(mynotifications(i)._top - 118)
+
+            End If
+        Next
+
+        Me.mynotifications(currentCountOfNotifications).Show(Ptitle, PmMessage, PTimeAlive, Pmode, Me, currentCountOfNotifications, My.Computer.Screen.WorkingArea.Right - 402 - 10, upper - 118, PtableElement)
+        currentCountOfNotifications = currentCountOfNotifications + 1
+    End Sub
+
+    Public Sub Shutdown()
+    End Sub
+End Class
