@@ -27,5 +27,8 @@ namespace videoDownloaderLib
         public virtual extern void setAccountSettings([MarshalAs(UnmanagedType.BStr)] string website, [MarshalAs(UnmanagedType.BStr)] string login, [MarshalAs(UnmanagedType.BStr)] string password);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1)]
         public virtual extern void setLicenceKey(int key1, int key2, int key3, int key4);
+        public virtual extern event _IlinkEvents_onLinkRetrievedEventHandler onLinkRetrieved;
+        public virtual extern event _IlinkEvents_progressDownloadEventHandler progressDownload;
+        public virtual extern event _IlinkEvents_endDownloadEventHandler endDownload;
     }
 }

@@ -227,6 +227,10 @@ namespace StreamLinkLib {
         [PreserveSigAttribute()]
         [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void freeThread([MarshalAs(UnmanagedType.BStr)] string uid);
+        
+        public virtual extern event _DStreamLinkEvents_NewLinkEventHandler NewLink;
+        
+        public virtual extern event _DStreamLinkEvents_errorGetNewLinkEventHandler errorGetNewLink;
     }
     
     /// <summary>

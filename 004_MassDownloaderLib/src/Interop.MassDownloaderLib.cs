@@ -250,6 +250,8 @@ namespace MassDownloaderLib {
         [System.Runtime.InteropServices.DispIdAttribute(11)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType=System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern byte isResumable([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string uid);
+        
+        public virtual extern event _DMassDownloaderEvents_downloadEventsEventHandler downloadEvents;
     }
     
     /// <summary>
