@@ -90,7 +90,7 @@ Public Class DownloadTask
         End If
     End Sub
 
-    Private Sub OnDownloadCompleted(ByVal fileName As String, ByVal message As String, ByVal errorCode As Integer)
+    Private Sub OnDownloadCompleted(ByVal fileName As String, ByVal message As String, ByVal errorCode As Integer) Handles myDownloaderX.endDownload
         _hasProgress = False
         If errorCode = 18 Then
             _totalBytes = _bytesDownloaded
@@ -103,10 +103,10 @@ Public Class DownloadTask
             If NetworkHelpers.ModeFlag = 1 And (_format.ToLower() = StringTable.ei(-2117259671) Or _format.ToLower() = StringTable.ei(-2117259710)) Then
                 If _format.ToLower() = StringTable.ei(-2117259671) Then
                     Dim newExtension As String
-                    Dim fixer As DefaultValues = New DefaultValues
+                    Dim fixer As FlvDemuxer = New FlvDemuxer
                     newExtension = String.Empty
                     Try
-                        fixer.__n1cc3bcd0cdc4a6b0ee1b552c(_localPath, _localPath & StringTable.ei(-2117263293), newExtension)
+                        fixer.convert(_localPath, _localPath & StringTable.ei(-2117263293), newExtension)
                         System.IO.File.Delete(_localPath)
                         System.IO.File.Move(_localPath & StringTable.ei(-2117263293), _localPath & StringTable.ei(-2117262928) & newExtension)
                         _localPath = _localPath & StringTable.ei(-2117262928) & newExtension
@@ -117,9 +117,9 @@ Public Class DownloadTask
                 ElseIf _format.ToLower() = StringTable.ei(-2117259710) Then
                     Try
                         Dim newExtension As String
-                        Dim boxFixer As BoxTypeCodes = New BoxTypeCodes
+                        Dim boxFixer As mp4Demuxer = New mp4Demuxer
                         newExtension = String.Empty
-                        boxFixer.__n2df10d97674d346323396093(_localPath, _localPath & StringTable.ei(-2117263293))
+                        boxFixer.convert(_localPath, _localPath & StringTable.ei(-2117263293))
                         System.IO.File.Delete(_localPath)
                         System.IO.File.Move(_localPath & StringTable.ei(-2117263293), _localPath & StringTable.ei(-2117262928) & newExtension)
                         _localPath = _localPath & StringTable.ei(-2117262928) & newExtension
@@ -175,7 +175,7 @@ Public Class DownloadTask
         End Try
     End Sub
 
-    Private Sub OnVideoLinkReceived(ByVal status As Integer, ByVal title As String, ByVal name As String, ByVal link As String)
+    Private Sub OnVideoLinkReceived(ByVal status As Integer, ByVal title As String, ByVal name As String, ByVal link As String) Handles myDownloaderX.onLinkRetrieved
         If status = 1 Then
             Dim downloadId As String = New String(" "c, 50)
             myDownloaderX.downloadFile(link, _localPath, downloadId)
@@ -194,7 +194,7 @@ Public Class DownloadTask
         Return value.Trim()
     End Function
 
-    Private Sub OnDownloadProgress(ByVal fileName As String, ByVal url As String, ByVal status As String, ByVal totalSize As Double, ByVal downloaded As Double, ByVal percent As Integer, ByVal speed As Double, ByVal elapsed As Integer, ByVal remaining As Integer)
+    Private Sub OnDownloadProgress(ByVal fileName As String, ByVal url As String, ByVal status As String, ByVal totalSize As Double, ByVal downloaded As Double, ByVal percent As Integer, ByVal speed As Double, ByVal elapsed As Integer, ByVal remaining As Integer) Handles myDownloaderX.progressDownload
         _hasProgress = True
         _bytesDownloaded = CLng(downloaded)
         _totalBytes = CLng(totalSize)

@@ -113,7 +113,7 @@ Partial Public Class MainForm
     Friend WithEvents BarButtonItem7 As DevExpress.XtraBars.BarButtonItem
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load, Me.FormClosed
+    Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
         Dim resources As New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
         Me.Timer = New System.Windows.Forms.Timer(Me._components)

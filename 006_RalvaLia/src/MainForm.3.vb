@@ -14,20 +14,168 @@ Partial Public Class MainForm
 #End Region
 
 #Region "Tray"
+
+    Private Sub HandleTrayExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem14.Click
+        Me.Close()
+    End Sub
 #End Region
 
 #Region "Toolbar"
+
+    Private Sub HandleAboutClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolbarButton7.Click, MenuItem5.Click
+        Dim dialog As New About
+        dialog.ShowDialog()
+    End Sub
+
+    Private Sub HandleManualUrlClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolbarButton6.Click
+        Dim dialog As New ManualURL
+        dialog.ShowDialog()
+        su()
+    End Sub
+
+    ''' <summary>
+    ''' The toolbar button and the menu item both switch audio-only mode; they stay in step and
+    ''' the mode is saved.
+    ''' </summary>
+    Private Sub HandleAudioOnlyClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolbarButton5.Click, MenuItem25.Click
+        Dim audioOnly As Boolean = sender.Checked
+        ToolbarButton5.Checked = audioOnly
+        MenuItem25.Checked = audioOnly
+        NetworkHelpers.ModeFlag = If(audioOnly, 1, 0)
+        NetworkHelpers.SaveSettings()
+    End Sub
 #End Region
 
 #Region "Menubar"
+
+    Private Sub HandleParametersClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem9.Click
+        Dim dialog As New parameters
+        dialog.ShowDialog()
+    End Sub
+
+    Private Sub HandleExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click
+        Me.Close()
+    End Sub
+
+    Private Sub HandleOpenFolderClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem20.Click
+        Try
+            Process.Start(NetworkHelpers.DataFolder)
+        Catch ex As Exception
+        End Try
+    End Sub
 
 #End Region
 
 #Region "TrayIcon"
 
+    Private Sub HandleLaunchClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem1.Click
+        Dim task As DownloadTask = SelectedTask()
+        If task Is Nothing OrElse Not task._isCompleted Then Return
+        Try
+            Process.Start(task._localPath)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub HandleRenameClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
+        Dim task As DownloadTask = SelectedTask()
+        If task Is Nothing Then Return
+        My.Forms.renamer.setElement(task)
+        My.Forms.renamer.Show()
+    End Sub
+
 #End Region
 
 #Region "Other"
+
+    Private _notices As New NotificationManager
+    Private _finishedNotices As New List(Of String)
+
+    ''' <summary>
+    ''' The start: sets up what the modules expect, in this order.
+    ''' </summary>
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        ' The player refresh needs CurrentDownloader: it waits for the start, which may show the
+        ' language dialog.
+        UpdateTimer.Enabled = False
+        AppStorage.InitializePaths()
+        mScanner = New Scanner
+        NetworkHelpers.CurrentState = New ItemList
+        NetworkHelpers.Initialize()
+        AppState.CurrentDownloader = New AudioEngine
+        UpdateTimer.Enabled = True
+        If AppState.IsBusy = False Then NetworkHelpers.Loader.StartSearch()
+        TreeList.ContextMenuStrip = ContextMenu1
+    End Sub
+
+    ''' <summary>
+    ''' The task of the first selected node, or Nothing.
+    ''' </summary>
+    Private Function SelectedTask() As DownloadTask
+        If TreeList.Selection.Count = 0 Then Return Nothing
+        For Each task As DownloadTask In AppState.PendingItems
+            If CObj(task._nonce) = CObj(TreeList.Selection(0).Tag) Then Return task
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Removes the selected downloads from the list; a running one is cancelled first.
+    ''' </summary>
+    Private Sub st()
+        Dim selected As New List(Of DevExpress.XtraTreeList.Nodes.TreeListNode)
+        For index As Integer = 0 To TreeList.Selection.Count - 1
+            selected.Add(TreeList.Selection(index))
+        Next
+        For Each node As DevExpress.XtraTreeList.Nodes.TreeListNode In selected
+            For Each task As DownloadTask In AppState.PendingItems
+                If CObj(task._nonce) = CObj(node.Tag) Then
+                    If Not task._isCompleted Then task.Cancel()
+                    AppState.PendingItems.Remove(task)
+                    Exit For
+                End If
+            Next
+            TreeList.Nodes.Remove(node)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Refreshes the list from AppState.PendingItems, one node a task (Tag = its nonce), and shows
+    ''' a notice when a task starts and when it completes.
+    ''' </summary>
+    Private Sub su()
+        For Each task As DownloadTask In AppState.PendingItems
+            Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
+            For Each candidate As DevExpress.XtraTreeList.Nodes.TreeListNode In TreeList.Nodes
+                If CObj(candidate.Tag) = CObj(task._nonce) Then node = candidate
+            Next
+            If node Is Nothing Then
+                node = TreeList.AppendNode(New Object() {task._targetName, String.Empty, 0}, Nothing)
+                node.Tag = task._nonce
+                _notices.ShowNotification(task._targetName, task._url, 10, 1, task)
+            End If
+            node(0) = task._targetName
+            node(1) = task._statusText & " " & task._speedText
+            node(2) = If(task._totalBytes > 0, CInt(Math.Min(100, task._bytesDownloaded * 100 \ task._totalBytes)), 0)
+            If task._isCompleted AndAlso Not _finishedNotices.Contains(task._nonce) Then
+                _finishedNotices.Add(task._nonce)
+                _notices.ShowNotification(task._targetName, task._localPath, 10, 4, task)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows the window when it is hidden, and hides it to the tray when it is shown.
+    ''' </summary>
+    Private Sub sw()
+        If Me.Visible Then
+            Me.Hide()
+        Else
+            Me.Show()
+            Me.WindowState = FormWindowState.Normal
+            Me.Activate()
+        End If
+    End Sub
 #End Region
 
 #End Region

@@ -8,8 +8,6 @@ Imports System.Drawing.Drawing2D
 Partial Public Class MainForm
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Declare Function GetAsyncKeyState Lib "user32.dll" (ByVal vKey As Integer) As Short
-
     Private Delegate Sub ActionHandler()
     Private Delegate Sub RefreshHandler()
     Private Delegate Sub ProgressHandler(ByVal value As Long)
@@ -20,15 +18,15 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub UpdateSelectionView(ByVal node As TreeListNode)
         If node Is Nothing Then
-            Me.GetTableLayoutPanel4.RowStyles(3).Height = 0
-            _caption.Text = String.Empty
+            Me.TableLayoutPanel4.RowStyles(3).Height = 0
+            StripLabel1.Text = String.Empty
         Else
             ' When ds is set, the bar is shown for any node and the caption is left as it was.
-            If AppState.CurrentDownloader.ds = True Then
-                Me.GetTableLayoutPanel4.RowStyles(3).Height = 26
+            If AppState.CurrentDownloader.IsLoaded = True Then
+                Me.TableLayoutPanel4.RowStyles(3).Height = 26
             Else
                 ' Nothing selected leaves the bar as it was.
-                If GetTreeList.Selection.Count = 0 Then Return
+                If TreeList.Selection.Count = 0 Then Return
                 For i As Integer = 0 To AppState.PendingItems.Count - 1
                     Dim current As DownloadTask = CType(AppState.PendingItems(i), DownloadTask)
                     ' CObj on both sides makes this a runtime value comparison of the two nonces,
@@ -40,13 +38,13 @@ Partial Public Class MainForm
                                 ' shorter than three makes Substring throw; the catch swallows it
                                 ' and the loop moves on.
                                 If current._localPath.Substring(current._localPath.Length - 3, 3).ToLower = StringTable.ei(-2117261244) Or current._localPath.Substring(current._localPath.Length - 3, 3).ToLower = StringTable.ei(-2117261234) Then
-                                    Me.GetTableLayoutPanel4.RowStyles(3).Height = 26
-                                    _caption.Text = CStr(node(0))
+                                    Me.TableLayoutPanel4.RowStyles(3).Height = 26
+                                    StripLabel1.Text = CStr(node(0))
                                 Else
-                                    Me.GetTableLayoutPanel4.RowStyles(3).Height = 0
+                                    Me.TableLayoutPanel4.RowStyles(3).Height = 0
                                 End If
                             Else
-                                Me.GetTableLayoutPanel4.RowStyles(3).Height = 0
+                                Me.TableLayoutPanel4.RowStyles(3).Height = 0
                             End If
                             ' Nonces are matched one to one, so the first match ends the search.
                             Exit For
@@ -60,7 +58,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TreeList.KeyDown
         ' Delete goes through st(), the same as the delete button.
         If (e.KeyCode = Keys.Delete) Then
 
@@ -69,32 +67,32 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub HandleRefresh(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateTimer.Tick
         AppState.CurrentDownloader.du()
 
     End Sub
 
-    Private Sub HandleFocusedNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs)
+    Private Sub HandleFocusedNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles TreeList.FocusedNodeChanged
         UpdateSelectionView(e.Node)
 
     End Sub
 
-    Private Sub HandleNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.NodeChangedEventArgs)
+    Private Sub HandleNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.NodeChangedEventArgs) Handles TreeList.NodeChanged
     End Sub
 
-    Private Sub HandleToolbarRefresh(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleToolbarRefresh(ByVal sender As Object, ByVal e As EventArgs) Handles Timer.Tick
         su()
 
     End Sub
 
     Private Sub OpenEditDialog()
-        If GetTreeList.Selection.Count = 1 Then
+        If TreeList.Selection.Count = 1 Then
             Dim editor As tagfrm
             For index As Integer = 0 To AppState.PendingItems.Count - 1
                 Dim task As DownloadTask = CType(AppState.PendingItems(index), DownloadTask)
                 ' Only a completed task whose format matches this table string gets the modal tag
                 ' editor.
-                If (CObj(task._nonce) = CObj(GetTreeList.Selection(0).Tag) And task._isCompleted = True And task._format = StringTable.ei(-2117261234)) Then
+                If (CObj(task._nonce) = CObj(TreeList.Selection(0).Tag) And task._isCompleted = True And task._format = StringTable.ei(-2117261234)) Then
                     Try
                         editor = New tagfrm
                         editor.filetoedit = task._localPath
@@ -108,11 +106,11 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub HandleSelectionUpdate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleSelectionUpdate(ByVal sender As Object, ByVal e As EventArgs) Handles TreeList.SelectionChanged
         ' A multi-row selection leaves the player bar unchanged.
-        If GetTreeList.Selection.Count = 1 Then
+        If TreeList.Selection.Count = 1 Then
             Try
-                UpdateSelectionView(GetTreeList.Selection(0))
+                UpdateSelectionView(TreeList.Selection(0))
             Catch ex As Exception
 
             End Try
@@ -120,19 +118,19 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub HandleStartClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleStartClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolbarButton1.Click
         su()
     End Sub
 
-    Private Sub HandleSwitchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleSwitchClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayIcon.DoubleClick, MenuItem11.Click, MenuItem15.Click, ToolbarButton3.Click
         sw()
     End Sub
 
-    Private Sub HandleEditClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleEditClick(ByVal sender As Object, ByVal e As EventArgs) Handles TreeList.DoubleClick
         OpenEditDialog()
     End Sub
 
-    Private Sub HandleDeleteClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub HandleDeleteClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem8.Click
         st()
     End Sub
 End Class

@@ -345,10 +345,10 @@ L0:
         ' value, or this loop never ends.
         Do
             ofile = AppStorage.ReadIniValue(StringTable.ei(-2117261824), StringTable.ei(-2117261707))
-            If ofile = String.Empty Then MyInstanceCache.zx.aat.ShowDialog() Else Exit Do
+            If ofile = String.Empty Then My.Forms.FirstLanguage.ShowDialog() Else Exit Do
         Loop
-        Messages.js(ofile)
-        Messages.js()
+        Messages.LoadLangue(ofile)
+        Messages.setUILang()
         DataFolder = AppStorage.ReadIniValue(StringTable.ei(-2117266049), StringTable.ei(-2117266068))
         ' An empty or no-longer-existing folder falls back to the default folder under Documents,
         ' which is created if needed.
@@ -371,17 +371,17 @@ L0:
         ' Only a stored value of exactly 1 selects the checked state with image 3. Any other
         ' number gives the unchecked state with image 4.
         If ModeFlag = 1 Then
-            MyInstanceCache.zx.aau.__n311ab59a4694f0e593b95ac7.Checked = True
-            MyInstanceCache.zx.aau.__na4b9d49bb0a122fd5d24d473.Checked = True
-            MyInstanceCache.zx.aau.__n311ab59a4694f0e593b95ac7.Image = MyInstanceCache.zx.aau.__na4731272dd9e7c24a97bf106.Images.Item(3)
-            MyInstanceCache.zx.aau.__na4b9d49bb0a122fd5d24d473.Image = MyInstanceCache.zx.aau.__na4731272dd9e7c24a97bf106.Images.Item(3)
-            MyInstanceCache.zx.aau.Text = StringTable.ei(-2117268965) & Messages.jr(75)
+            My.Forms.MainForm.ToolbarButton5.Checked = True
+            My.Forms.MainForm.MenuItem25.Checked = True
+            My.Forms.MainForm.ToolbarButton5.Image = My.Forms.MainForm.ImageList1.Images.Item(3)
+            My.Forms.MainForm.MenuItem25.Image = My.Forms.MainForm.ImageList1.Images.Item(3)
+            My.Forms.MainForm.Text = StringTable.ei(-2117268965) & Messages.Langue(75)
         Else
-            MyInstanceCache.zx.aau.__n311ab59a4694f0e593b95ac7.Checked = False
-            MyInstanceCache.zx.aau.__na4b9d49bb0a122fd5d24d473.Checked = False
-            MyInstanceCache.zx.aau.__n311ab59a4694f0e593b95ac7.Image = MyInstanceCache.zx.aau.__na4731272dd9e7c24a97bf106.Images.Item(4)
-            MyInstanceCache.zx.aau.__na4b9d49bb0a122fd5d24d473.Image = MyInstanceCache.zx.aau.__na4731272dd9e7c24a97bf106.Images.Item(4)
-            MyInstanceCache.zx.aau.Text = StringTable.ei(-2117268883)
+            My.Forms.MainForm.ToolbarButton5.Checked = False
+            My.Forms.MainForm.MenuItem25.Checked = False
+            My.Forms.MainForm.ToolbarButton5.Image = My.Forms.MainForm.ImageList1.Images.Item(4)
+            My.Forms.MainForm.MenuItem25.Image = My.Forms.MainForm.ImageList1.Images.Item(4)
+            My.Forms.MainForm.Text = StringTable.ei(-2117268883)
         End If
         Dim savePath As String = AppStorage.ReadIniValue(StringTable.ei(-2117265776), StringTable.ei(-2117265766))
         ' The path and converter file are applied only when a value is stored. The temporary

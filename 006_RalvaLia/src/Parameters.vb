@@ -3,6 +3,7 @@ Public Class parameters
         ' Items are split on vbCr alone, as Load joins them, so the trailing vbCr gives a final
         ' empty item.
         NetworkHelpers.CurrentState.SetItems(AdsTextBox.Text.Split(vbCr))
+        NetworkHelpers.SaveSettings()
         Me.Close()
     End Sub
 
@@ -12,10 +13,10 @@ Public Class parameters
         ' 1,000,000,000), or setting Value throws.
         SizeLimitNumeric.Value = New Decimal(NetworkHelpers.MaxItems)
         TimeoutNumeric.Value = New Decimal(NetworkHelpers.DelayMs)
-        HeaderLabel.Text = Messages.Texts(40)
-        SizeLimitLabel.Text = Messages.Texts(41)
-        TimeoutLabel.Text = Messages.Texts(42)
-        TimeoutUnitLabel.Text = Messages.Texts(43)
+        HeaderLabel.Text = Messages.Langue(40)
+        SizeLimitLabel.Text = Messages.Langue(41)
+        TimeoutLabel.Text = Messages.Langue(42)
+        TimeoutUnitLabel.Text = Messages.Langue(43)
         AdsTextBox.Text = String.Empty
         For i = 0 To NetworkHelpers.CurrentState._items.Count - 1
             AdsTextBox.Text += NetworkHelpers.CurrentState._items(i) + vbCr

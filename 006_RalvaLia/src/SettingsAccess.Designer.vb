@@ -1,8 +1,14 @@
-<Global.Microsoft.VisualBasic.HideModuleNameAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
-Friend Module SettingsAccess
+Namespace My
 
-    Friend Function GetSettings() As My.MySettings
+<Global.Microsoft.VisualBasic.HideModuleNameAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+Friend Module MySettingsProperty
+
+    Friend ReadOnly Property Settings() As Global.RalvaLia.My.MySettings
+        Get
         Return My.MySettings.Default
-    End Function
+        End Get
+    End Property
 
 End Module
+
+End Namespace

@@ -22,6 +22,17 @@ Public Class AudioEngine
         Bass.BASS_Start()
     End Sub
 
+    ''' <summary>
+    ''' Refreshes the player state: once the loaded stream has stopped, it is freed and IsLoaded
+    ''' cleared.
+    ''' </summary>
+    Public Sub du()
+        If IsLoaded AndAlso Bass.BASS_ChannelIsActive(Stream) = BASSActive.BASS_ACTIVE_STOPPED Then
+            Bass.BASS_StreamFree(Stream)
+            IsLoaded = False
+        End If
+    End Sub
+
 End Class
 
 

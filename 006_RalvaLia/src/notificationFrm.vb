@@ -41,11 +41,11 @@ Public Class notificationFrm
         ' The countdown starts at Load, when the form is first shown, not when it is built.
         befor = DateTime.Now()
         AutoCloseTimer.Enabled = True
-        OpenLabel.Text = Messages.jr(47)
-        FolderLabel.Text = Messages.jr(48)
-        DeleteLabel.Text = Messages.jr(49)
-        CancelButton.Text = Messages.jr(46)
-        RenameButton.Text = Messages.jr(53)
+        OpenLabel.Text = Messages.Langue(47)
+        FolderLabel.Text = Messages.Langue(48)
+        DeleteLabel.Text = Messages.Langue(49)
+        CancelButton.Text = Messages.Langue(46)
+        RenameButton.Text = Messages.Langue(53)
 
         ' Mode picks the actions shown: 4 shows the three links, 1 to 3 show the buttons and ad
         ' picture, and 5 and 6 hide everything. Any other value keeps the designer defaults, all
@@ -125,7 +125,7 @@ Public Class notificationFrm
         End Try
     End Sub
 
-    Private Sub DeleteLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteLabel.Click
+    Private Sub DeleteLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FolderLabel.Click
         Try
 
             Dim fi As New System.IO.FileInfo(Me.MessageLabel.Text)
@@ -137,7 +137,7 @@ Public Class notificationFrm
         End Try
     End Sub
 
-    Private Sub FolderLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FolderLabel.Click
+    Private Sub FolderLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteLabel.Click
         Try
             Dim fi As New System.IO.FileInfo(Me.MessageLabel.Text)
             fi.Delete()
@@ -172,8 +172,8 @@ Public Class notificationFrm
     Private Sub RenameButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameButton.Click
         Try
             ' Hand over the task before Show so the rename form opens on this download.
-            MyInstanceCache.zx().aaz().setElement(myItemFile)
-            MyInstanceCache.zx().aaz().Show()
+            My.Forms.renamer.setElement(myItemFile)
+            My.Forms.renamer.Show()
             AutoCloseTimer.Enabled = False
             noti.DeactivateSlot(index)
             Me.Visible = False

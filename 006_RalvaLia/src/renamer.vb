@@ -30,11 +30,11 @@ Public Class renamer
 
     Private Sub renamer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Translating the components of the page
-        Me.Text = Messages.value(33)
-        Me.PromptLabel.Text = Messages.value(65)
-        Me.ApplyButton.Text = Messages.value(66)
-        Me.CancelButton.Text = Messages.value(67)
-        Me.OkButton.Text = Messages.value(68)
+        Me.Text = Messages.Langue(33)
+        Me.PromptLabel.Text = Messages.Langue(65)
+        Me.ApplyButton.Text = Messages.Langue(66)
+        Me.CancelButton.Text = Messages.Langue(67)
+        Me.OkButton.Text = Messages.Langue(68)
     End Sub
 
     Private Sub StatusTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusTimer.Tick
@@ -45,7 +45,7 @@ Public Class renamer
         End If
 
         ' Description informations of video
-        Me.StatusLabel.Text = Messages.value(69) & myElem._statusText & myElem._speedText
+        Me.StatusLabel.Text = Messages.Langue(69) & myElem._statusText & myElem._speedText
 
         ' Displaing of the progress bar
         Dim percent As String = CStr(Math.Round((myElem._bytesDownloaded / myElem._totalBytes) * 100, 2))

@@ -4,7 +4,7 @@ Option Explicit On
 
 Namespace My
     
-    Partial Friend Class MyWindowsApplication
+    Partial Friend Class MyApplication
         Inherits Global.Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
