@@ -8,11 +8,13 @@ Imports System.Text
 
 Public Module NativeMethods
 
+    Private ReadOnly IniEncoding As New UTF8Encoding(False)
+
     Private Function ReadIni(ByVal fileName As String) As List(Of KeyValuePair(Of String, List(Of String())))
         Dim sections As New List(Of KeyValuePair(Of String, List(Of String())))
         If Not File.Exists(fileName) Then Return sections
         Dim current As List(Of String()) = Nothing
-        For Each rawLine As String In File.ReadAllLines(fileName, Encoding.Default)
+        For Each rawLine As String In File.ReadAllLines(fileName, IniEncoding)
             Dim line As String = rawLine.Trim()
             If line.StartsWith("[") AndAlso line.EndsWith("]") Then
                 current = New List(Of String())
@@ -69,7 +71,7 @@ Public Module NativeMethods
             Next
         Next
         Try
-            File.WriteAllText(lpFileName, text.ToString(), Encoding.Default)
+            File.WriteAllText(lpFileName, text.ToString(), IniEncoding)
             Return 1
         Catch ex As IOException
             Return 0
@@ -83,7 +85,7 @@ Public Module NativeMethods
         For Each section As KeyValuePair(Of String, List(Of String())) In ReadIni(lpFileName)
             names.Append(section.Key & vbNullChar)
         Next
-        Dim bytes As Byte() = Encoding.Default.GetBytes(names.ToString())
+        Dim bytes As Byte() = IniEncoding.GetBytes(names.ToString())
         Dim length As Integer = Math.Min(bytes.Length, nSize - 2)
         Array.Copy(bytes, lpszReturnBuffer, length)
         lpszReturnBuffer(length) = 0
