@@ -16,13 +16,18 @@ packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages:
 runner="$packages/xunit.runner.console/2.9.3/tools/net48"
 home=$(mktemp -d)
 log=$(mktemp)
-status=0
-for tests in tests/InteropTests/bin/Debug/net48/InteropTests.dll tests/RalvaLiaTests/bin/Debug/net48/RalvaLia.Tests.dll; do
-    folder=$(dirname "$tests")
+for folder in tests/InteropTests/bin/Debug/net48 tests/RalvaLiaTests/bin/Debug/net48; do
     # The forms read Application.StartupPath (lang/), which is the runner's folder: it runs from beside them.
     cp -r "$runner"/. "$folder"/
-    (cd "$folder" && HOME="$home" MONO_IOMAP=all timeout 900 xvfb-run -a mono xunit.console.exe "$(basename "$tests")" -parallel none -noshadow) 2>&1 | tee -a "$log" || status=1
 done
+status=0
+# One X server for every test assembly.
+HOME="$home" MONO_IOMAP=all timeout 1200 xvfb-run -a -s "-screen 0 1024x768x24" bash -c '
+    status=0
+    for tests in tests/InteropTests/bin/Debug/net48/InteropTests.dll tests/RalvaLiaTests/bin/Debug/net48/RalvaLia.Tests.dll; do
+        (cd "$(dirname "$tests")" && mono xunit.console.exe "$(basename "$tests")" -parallel none -noshadow -verbose) || status=1
+    done
+    exit $status' 2>&1 | grep -v -e "\[FINISHED\]" | tee "$log" || status=1
 awk '/Total: [0-9]+, Errors/ { gsub(",", ""); total += $3; errors += $5; failed += $7; skipped += $9 }
      END { printf "%d passed, %d failed, %d skipped\n", total - errors - failed - skipped, errors + failed, skipped }' "$log"
 rm -rf "$home" "$log"

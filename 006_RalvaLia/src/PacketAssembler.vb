@@ -49,7 +49,7 @@ Public Class PacketAssembler
             Dim dataAsString As String = System.Text.Encoding.UTF8.GetString(currentPacket.Data)
             If dataAsString.Contains("Content-Encoding: gzip" & vbCrLf) = True Then
                 isTagStarted = True
-                byteStartFrom = dataAsString.IndexOf("Content-Encoding: gzip" & vbCrLf) + 4
+                byteStartFrom = dataAsString.IndexOf(vbCrLf & vbCrLf) + 4
                 byteEndFrom = byteEndFrom - byteStartFrom
             End If
             If isTagStarted = True Then

@@ -488,7 +488,9 @@ Public Class mp4Demuxer
                         sampleIndex = 0
 
 
-                        For Chunknumber = 0 To listChunksAddress.GetUpperBound(0) - 2
+                        ' The offset table has atom size / 4 + 1 slots; the offsets fill the first
+                        ' (atom size - 16) / 4 of them, so the last chunk is at upper bound - 5.
+                        For Chunknumber = 0 To listChunksAddress.GetUpperBound(0) - 5
                             ' This starts at the chunk's absolute offset and grows with each
                             ' sample read, so it ends equal to the stream position after the
                             ' chunk.

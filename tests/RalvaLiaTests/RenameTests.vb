@@ -1,6 +1,7 @@
 Public Class RenameTests
 
     Public Sub New()
+        MainWindow()
         OnUi(AddressOf PrepareSettings)
     End Sub
 

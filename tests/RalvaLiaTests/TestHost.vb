@@ -12,6 +12,8 @@ Friend Module TestHost
     Private ReadOnly _files As New Dictionary(Of String, Byte())
     Public ReadOnly HeldDownload As New ManualResetEvent(True)
     Public BaseUrl As String
+    ''' <summary>What a form's event threw on the UI thread since the last OnUi.</summary>
+    Public UiFailure As Exception
     Public ReadOnly DataDir As String = Path.Combine(Path.GetDirectoryName(GetType(TestHost).Assembly.Location), "data")
 
     ''' <summary>
@@ -20,14 +22,20 @@ Friend Module TestHost
     Public Sub OnUi(ByVal action As Action)
         Start()
         Dim failure As Exception = Nothing
-        _host.Invoke(New MethodInvoker(Sub()
-                                           Try
-                                               action()
-                                           Catch ex As Exception
-                                               failure = ex
-                                           End Try
-                                       End Sub))
+        Dim result As IAsyncResult = _host.BeginInvoke(New MethodInvoker(Sub()
+                                                                             Try
+                                                                                 action()
+                                                                             Catch ex As Exception
+                                                                                 failure = ex
+                                                                             End Try
+                                                                         End Sub))
+        If Not result.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("The UI thread did not answer.")
         If failure IsNot Nothing Then Throw New Exception("On the UI thread: " & failure.ToString(), failure)
+        If UiFailure IsNot Nothing Then
+            Dim unhandled As Exception = UiFailure
+            UiFailure = Nothing
+            Throw New Exception("Unhandled on the UI thread: " & unhandled.ToString(), unhandled)
+        End If
     End Sub
 
     Public Sub PostToUi(ByVal action As Action)
@@ -96,6 +104,23 @@ Friend Module TestHost
         Return window
     End Function
 
+    ''' <summary>
+    ''' The open form of type T that satisfies match, or Nothing; read on the UI thread.
+    ''' </summary>
+    Public Function OpenForm(Of T As Form)(Optional ByVal match As Func(Of T, Boolean) = Nothing) As T
+        For Each candidate As Form In Application.OpenForms
+            If TypeOf candidate Is T AndAlso (match Is Nothing OrElse match(CType(candidate, T))) Then Return CType(candidate, T)
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Clicks a control the way the user does, through its protected OnClick.
+    ''' </summary>
+    Public Sub Click(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
+    End Sub
+
     Private Sub Start()
         SyncLock _files
             If _host IsNot Nothing Then Return
@@ -108,6 +133,8 @@ Friend Module TestHost
             serverThread.Start()
             Dim ready As New ManualResetEvent(False)
             Dim uiThread As New Thread(Sub()
+                                           Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+                                           AddHandler Application.ThreadException, Sub(sender, e) UiFailure = e.Exception
                                            _host = New Form()
                                            Dim handle As IntPtr = _host.Handle
                                            ready.Set()

@@ -1,0 +1,63 @@
+Public Class SettingsTests
+
+    Public Sub New()
+        MainWindow()
+        OnUi(AddressOf PrepareSettings)
+    End Sub
+
+    <Fact>
+    Public Sub InitializeReadsBackWhatSaveSettingsKeptAcrossARestart()
+        OnUi(Sub()
+                 Dim folder As String = NetworkHelpers.DataFolder
+                 NetworkHelpers.MaxItems = 123
+                 NetworkHelpers.DelayMs = 45
+                 NetworkHelpers.ModeFlag = 1
+                 NetworkHelpers.SaveSettings()
+                 NetworkHelpers.MaxItems = 0
+                 NetworkHelpers.DelayMs = 0
+                 NetworkHelpers.ModeFlag = 0
+
+                 NetworkHelpers.Initialize()
+
+                 Assert.Equal(folder & StringTable.ei(-2117260317), NetworkHelpers.DataFolder)
+                 Assert.Equal(123L, NetworkHelpers.MaxItems)
+                 Assert.Equal(45L, NetworkHelpers.DelayMs)
+                 Assert.Equal(1L, NetworkHelpers.ModeFlag)
+                 Assert.True(Global.RalvaLia.My.Forms.MainForm.ToolbarButton5.Checked)
+                 NetworkHelpers.ModeFlag = 0
+                 NetworkHelpers.SaveSettings()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AStoredFolderThatNoLongerExistsFallsBackToTheDefaultFolder()
+        OnUi(Sub()
+                 Dim folder As String = NetworkHelpers.DataFolder
+                 Directory.Delete(folder)
+                 NetworkHelpers.Initialize()
+                 Assert.Equal(NetworkHelpers.GetDefaultFolder() & StringTable.ei(-2117260317), NetworkHelpers.DataFolder)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ItemListKeepsTheParametersListAcrossANewInstance()
+        Dim list As New ItemList
+        list.SetItems(New String() {"first", vbLf & "second", ""})
+
+        Assert.Equal(New Object() {"first", "second", ""}, New ItemList()._items.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub FirstLanguageStoresTheChosenLanguageWhereInitializeReadsIt()
+        OnUi(Sub()
+                 AppStorage.DeleteIniKey(StringTable.ei(-2117261824), StringTable.ei(-2117261707))
+                 Dim dialog As New FirstLanguage
+                 dialog.Show()
+                 dialog.LanguageList.SelectedItem = "English"
+                 dialog.OkButton.PerformClick()
+
+                 Assert.Equal("English", AppStorage.ReadIniValue(StringTable.ei(-2117261824), StringTable.ei(-2117261707)))
+             End Sub)
+    End Sub
+
+End Class

@@ -1,0 +1,36 @@
+Public Class TagTests
+
+    Private Shared Function Copy(ByVal name As String) As String
+        Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mp3")
+        File.Copy(Path.Combine(DataDir, name), target)
+        Return target
+    End Function
+
+    <Fact>
+    Public Sub TagfrmReadsAndSavesTheTagsOfAnMp3()
+        Dim file As String = Copy("tagged.mp3")
+        OnUi(Sub()
+                 Dim editor As New tagfrm
+                 editor.filetoedit = file
+                 editor.Show()
+                 Assert.Equal("Sine", editor.titleText.Text)
+                 Assert.Equal("Tester", editor.artistText.Text)
+                 editor.titleText.Text = "Square"
+                 editor.albumText.Text = "Waves"
+                 editor.Button1.PerformClick()
+             End Sub)
+
+        Dim reread As New ID3COM.ID3ComTagClass
+        reread.Link(file)
+        Assert.True(reread.HasV2Tag)
+        Assert.Equal(New String() {"Square", "Tester", "Waves"}, New String() {reread.Title, reread.Artist, reread.Album})
+    End Sub
+
+    <Fact>
+    Public Sub Id3TagReaderBuildsTheNameFromArtistAndTitleOrKeepsTheGivenOne()
+        Dim reader As New Id3TagReader
+        Assert.Equal("Tester" & StringTable.GetString(-2117260942) & "Sine" & StringTable.GetString(-2117260956), reader.GetArtistAndTitle(Copy("tagged.mp3"), "given.mp3"))
+        Assert.Equal("given.mp3", reader.GetArtistAndTitle(Copy("untagged.mp3"), "given.mp3"))
+    End Sub
+
+End Class
