@@ -11,6 +11,23 @@ Partial Public Class MainForm
 #Region "Controls"
 
 #Region "ToolStrip"
+
+    Private Sub HandleLaunchClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem1.Click
+        Dim task As DownloadTask = SelectedTask()
+        If task Is Nothing OrElse Not task._isCompleted Then Return
+        Try
+            Process.Start(task._localPath)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub HandleRenameClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
+        Dim task As DownloadTask = SelectedTask()
+        If task Is Nothing Then Return
+        My.Forms.renamer.setElement(task)
+        My.Forms.renamer.Show()
+    End Sub
+
 #End Region
 
 #Region "Tray"
@@ -67,22 +84,6 @@ Partial Public Class MainForm
 #End Region
 
 #Region "TrayIcon"
-
-    Private Sub HandleLaunchClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem1.Click
-        Dim task As DownloadTask = SelectedTask()
-        If task Is Nothing OrElse Not task._isCompleted Then Return
-        Try
-            Process.Start(task._localPath)
-        Catch ex As Exception
-        End Try
-    End Sub
-
-    Private Sub HandleRenameClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem10.Click
-        Dim task As DownloadTask = SelectedTask()
-        If task Is Nothing Then Return
-        My.Forms.renamer.setElement(task)
-        My.Forms.renamer.Show()
-    End Sub
 
 #End Region
 

@@ -20,10 +20,13 @@ Public Class TagTests
                  editor.Button1.PerformClick()
              End Sub)
 
-        Dim reread As New ID3COM.ID3ComTagClass
-        reread.Link(file)
-        Assert.True(reread.HasV2Tag)
-        Assert.Equal(New String() {"Square", "Tester", "Waves"}, New String() {reread.Title, reread.Artist, reread.Album})
+        OnUi(Sub()
+                 Dim reread As New tagfrm
+                 reread.filetoedit = file
+                 reread.Show()
+                 Assert.Equal(New String() {"Square", "Tester", "Waves"}, New String() {reread.titleText.Text, reread.artistText.Text, reread.albumText.Text})
+                 reread.Close()
+             End Sub)
     End Sub
 
     <Fact>
