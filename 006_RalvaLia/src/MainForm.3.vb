@@ -31,10 +31,6 @@ Partial Public Class MainForm
 #End Region
 
 #Region "Tray"
-
-    Private Sub HandleTrayExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem14.Click
-        Me.Close()
-    End Sub
 #End Region
 
 #Region "Toolbar"
@@ -70,7 +66,7 @@ Partial Public Class MainForm
         dialog.ShowDialog()
     End Sub
 
-    Private Sub HandleExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click
+    Private Sub HandleExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem7.Click, MenuItem14.Click
         Me.Close()
     End Sub
 
@@ -114,8 +110,15 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function SelectedTask() As DownloadTask
         If TreeList.Selection.Count = 0 Then Return Nothing
+        Return TaskOf(TreeList.Selection(0))
+    End Function
+
+    ''' <summary>
+    ''' The task whose nonce is the node's Tag, or Nothing.
+    ''' </summary>
+    Private Function TaskOf(ByVal node As DevExpress.XtraTreeList.Nodes.TreeListNode) As DownloadTask
         For Each task As DownloadTask In AppState.PendingItems
-            If CObj(task._nonce) = CObj(TreeList.Selection(0).Tag) Then Return task
+            If CObj(task._nonce) = CObj(node.Tag) Then Return task
         Next
         Return Nothing
     End Function
@@ -129,13 +132,11 @@ Partial Public Class MainForm
             selected.Add(TreeList.Selection(index))
         Next
         For Each node As DevExpress.XtraTreeList.Nodes.TreeListNode In selected
-            For Each task As DownloadTask In AppState.PendingItems
-                If CObj(task._nonce) = CObj(node.Tag) Then
-                    If Not task._isCompleted Then task.Cancel()
-                    AppState.PendingItems.Remove(task)
-                    Exit For
-                End If
-            Next
+            Dim task As DownloadTask = TaskOf(node)
+            If task IsNot Nothing Then
+                If Not task._isCompleted Then task.Cancel()
+                AppState.PendingItems.Remove(task)
+            End If
             TreeList.Nodes.Remove(node)
         Next
     End Sub
@@ -151,7 +152,7 @@ Partial Public Class MainForm
                 If CObj(candidate.Tag) = CObj(task._nonce) Then node = candidate
             Next
             If node Is Nothing Then
-                node = TreeList.AppendNode(New Object() {task._targetName, String.Empty, 0}, Nothing)
+                node = TreeList.AppendNode(Nothing, Nothing)
                 node.Tag = task._nonce
                 _notices.ShowNotification(task._targetName, task._url, 10, 1, task)
             End If
