@@ -16,7 +16,8 @@ Public Module NativeMethods
         Dim current As List(Of String()) = Nothing
         For Each rawLine As String In File.ReadAllLines(fileName, IniEncoding)
             Dim line As String = rawLine.Trim()
-            If line.StartsWith("[") AndAlso line.EndsWith("]") Then
+            ' A line that holds "=" is a key line, even when its key begins with "[" and its value ends with "]".
+            If line.StartsWith("[") AndAlso line.EndsWith("]") AndAlso Not line.Contains("=") Then
                 current = New List(Of String())
                 sections.Add(New KeyValuePair(Of String, List(Of String()))(line.Substring(1, line.Length - 2), current))
             ElseIf current IsNot Nothing AndAlso line.Contains("=") AndAlso Not line.StartsWith(";") Then

@@ -1,4 +1,9 @@
 Public Class parameters
+    ' Building the form sets each control's default, which its handler applies at once: the values
+    ' in force are kept first, for Load to show.
+    Private ReadOnly storedMaxItems As Long = NetworkHelpers.MaxItems
+    Private ReadOnly storedDelayMs As Long = NetworkHelpers.DelayMs
+
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         ' Items are split on vbCr alone, as Load joins them, so the trailing vbCr gives a final
         ' empty item.
@@ -11,8 +16,8 @@ Public Class parameters
         PathTextBox.Text = NetworkHelpers.DataFolder
         ' Stored values must lie within each control's Minimum and Maximum (timeout 5 to
         ' 1,000,000,000), or setting Value throws.
-        SizeLimitNumeric.Value = New Decimal(NetworkHelpers.MaxItems)
-        TimeoutNumeric.Value = New Decimal(NetworkHelpers.DelayMs)
+        SizeLimitNumeric.Value = New Decimal(storedMaxItems)
+        TimeoutNumeric.Value = New Decimal(storedDelayMs)
         HeaderLabel.Text = Messages.Langue(40)
         SizeLimitLabel.Text = Messages.Langue(41)
         TimeoutLabel.Text = Messages.Langue(42)
