@@ -94,4 +94,30 @@ Public Class MainWindowTests
         OnUi(Sub() Assert.Equal(task._targetName, OpenForm(Of notificationFrm)(Function(f) f.mode = 4 AndAlso f.mMessage = task._localPath).mTitle))
     End Sub
 
+    <Fact>
+    Public Sub HideToTrayShowsTheTrayIconAndItsMenuRestoresTheWindow()
+        OnUi(Sub()
+                 _window.ToolbarButton3.PerformClick()
+                 Assert.False(_window.Visible)
+                 Assert.NotNull(_window.TrayIcon.Icon)
+                 Assert.True(_window.TrayIcon.Visible)
+
+                 _window.MenuItem15.PerformClick()
+                 Assert.True(_window.Visible)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheToolbarsAboutOpensTheAboutBoxAndOkClosesIt()
+        PostToUi(Sub() _window.ToolbarButton7.PerformClick())
+        Assert.True(WaitFor(Function() OpenForm(Of About)() IsNot Nothing))
+        Dim dialog As About = Nothing
+        OnUi(Sub()
+                 dialog = OpenForm(Of About)()
+                 dialog.OK_Button.PerformClick()
+             End Sub)
+        Assert.True(WaitFor(Function() OpenForm(Of About)() Is Nothing))
+        Assert.Equal(DialogResult.OK, dialog.DialogResult)
+    End Sub
+
 End Class
