@@ -26,7 +26,7 @@ Namespace ID3COM
         Private _tagTypes As TagLib.TagTypes
 
         Public Sub Link(ByVal fileName As String) Implements ID3ComTag.Link
-            Using file As TagLib.File = TagLib.File.Create(fileName)
+            Using file As TagLib.File = TagLib.File.Create(fileName, "taglib/mp3", TagLib.ReadStyle.Average)
                 _fileName = fileName
                 _tagTypes = file.TagTypesOnDisk
                 Dim tag As TagLib.Tag = file.Tag
@@ -61,7 +61,7 @@ Namespace ID3COM
         Public Property Genre As Integer Implements ID3ComTag.Genre
 
         Public Sub SaveV2Tag() Implements ID3ComTag.SaveV2Tag
-            Using file As TagLib.File = TagLib.File.Create(_fileName)
+            Using file As TagLib.File = TagLib.File.Create(_fileName, "taglib/mp3", TagLib.ReadStyle.Average)
                 Dim tag As TagLib.Tag = file.GetTag(TagLib.TagTypes.Id3v2, True)
                 tag.Title = Title
                 tag.Performers = New String() {Artist}

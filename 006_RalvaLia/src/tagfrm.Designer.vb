@@ -173,7 +173,7 @@ Partial Class tagfrm
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(98, 32)
         Me.Button1.TabIndex = 15
-        Me.Button1.Text = "Annuler"
+        Me.Button1.Text = "Enregistrer"
         Me.Button1.UseVisualStyleBackColor = True
         '
         'Button2
@@ -182,7 +182,7 @@ Partial Class tagfrm
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(98, 32)
         Me.Button2.TabIndex = 16
-        Me.Button2.Text = "Enregistrer"
+        Me.Button2.Text = "Annuler"
         Me.Button2.UseVisualStyleBackColor = True
         '
         'RibbonControl1

@@ -1,7 +1,8 @@
 Public Class TagTests
 
     Private Shared Function Copy(ByVal name As String) As String
-        Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mp3")
+        ' Named as the program names an MP3 it makes: its extension is a StringTable placeholder.
+        Dim target As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & StringTable.ei(-2117260956))
         File.Copy(Path.Combine(DataDir, name), target)
         Return target
     End Function
@@ -17,7 +18,7 @@ Public Class TagTests
                  Assert.Equal("Tester", editor.artistText.Text)
                  editor.titleText.Text = "Square"
                  editor.albumText.Text = "Waves"
-                 editor.Button1.PerformClick()
+                 editor.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Enregistrer").PerformClick()
              End Sub)
 
         OnUi(Sub()
