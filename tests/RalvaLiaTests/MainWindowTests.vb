@@ -22,14 +22,11 @@ Public Class MainWindowTests
     Private Function EnterUrls(ByVal text As String) As DownloadTask()
         Dim before As Integer
         OnUi(Sub() before = AppState.PendingItems.Count)
-        PostToUi(Sub() _window.ToolbarButton6.PerformClick())
-        Assert.True(WaitFor(Function() OpenForm(Of ManualURL)() IsNot Nothing))
-        OnUi(Sub()
-                 Dim dialog As ManualURL = OpenForm(Of ManualURL)()
-                 dialog.UrlTextBox.Text = text
-                 dialog.ConfirmButton.PerformClick()
-             End Sub)
-        Assert.True(WaitFor(Function() OpenForm(Of ManualURL)() Is Nothing))
+        UseDialog(Of ManualURL)(Sub() _window.ToolbarButton6.PerformClick(),
+                                Sub(dialog)
+                                    dialog.UrlTextBox.Text = text
+                                    dialog.ConfirmButton.PerformClick()
+                                End Sub)
         Dim added As DownloadTask() = Nothing
         OnUi(Sub() added = AppState.PendingItems.Cast(Of DownloadTask)().Skip(before).ToArray())
         Return added
@@ -109,14 +106,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub TheToolbarsAboutOpensTheAboutBoxAndOkClosesIt()
-        PostToUi(Sub() _window.ToolbarButton7.PerformClick())
-        Assert.True(WaitFor(Function() OpenForm(Of About)() IsNot Nothing))
-        Dim dialog As About = Nothing
-        OnUi(Sub()
-                 dialog = OpenForm(Of About)()
-                 dialog.OK_Button.PerformClick()
-             End Sub)
-        Assert.True(WaitFor(Function() OpenForm(Of About)() Is Nothing))
+        Dim dialog As About = UseDialog(Of About)(Sub() _window.ToolbarButton7.PerformClick(), Sub(about) about.OK_Button.PerformClick())
         Assert.Equal(DialogResult.OK, dialog.DialogResult)
     End Sub
 

@@ -35,15 +35,12 @@ Public Class SettingsTests
                  NetworkHelpers.MaxItems = 300
                  NetworkHelpers.DelayMs = 20
              End Sub)
-        PostToUi(Sub() Global.RalvaLia.My.Forms.MainForm.MenuItem9.PerformClick())
-        Assert.True(WaitFor(Function() OpenForm(Of parameters)() IsNot Nothing))
         Dim shown As Decimal() = Nothing
-        OnUi(Sub()
-                 Dim dialog As parameters = OpenForm(Of parameters)()
-                 shown = New Decimal() {dialog.SizeLimitNumeric.Value, dialog.TimeoutNumeric.Value}
-                 dialog.SaveButton.PerformClick()
-             End Sub)
-        Assert.True(WaitFor(Function() OpenForm(Of parameters)() Is Nothing))
+        UseDialog(Of parameters)(Sub() Global.RalvaLia.My.Forms.MainForm.MenuItem9.PerformClick(),
+                                 Sub(dialog)
+                                     shown = New Decimal() {dialog.SizeLimitNumeric.Value, dialog.TimeoutNumeric.Value}
+                                     dialog.SaveButton.PerformClick()
+                                 End Sub)
 
         Assert.Equal(New Decimal() {300D, 20D}, shown)
         Assert.Equal("300", AppStorage.ReadIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266085)))

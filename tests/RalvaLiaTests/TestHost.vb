@@ -115,6 +115,22 @@ Friend Module TestHost
     End Function
 
     ''' <summary>
+    ''' Opens a modal dialog through open (posted, as ShowDialog blocks the UI thread), runs act on
+    ''' it there, and waits until it has closed.
+    ''' </summary>
+    Public Function UseDialog(Of T As Form)(ByVal open As Action, ByVal act As Action(Of T)) As T
+        PostToUi(open)
+        Assert.True(WaitFor(Function() OpenForm(Of T)() IsNot Nothing))
+        Dim dialog As T = Nothing
+        OnUi(Sub()
+                 dialog = OpenForm(Of T)()
+                 act(dialog)
+             End Sub)
+        Assert.True(WaitFor(Function() OpenForm(Of T)() Is Nothing))
+        Return dialog
+    End Function
+
+    ''' <summary>
     ''' Clicks a control the way the user does, through its protected OnClick.
     ''' </summary>
     Public Sub Click(ByVal control As Control)
