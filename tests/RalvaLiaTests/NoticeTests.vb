@@ -18,4 +18,29 @@ Public Class NoticeTests
         Assert.False(IO.File.Exists(file))
     End Sub
 
+    <Fact>
+    Public Sub TheCancelButtonOfAStartNoticeCancelsTheRunningDownload()
+        HeldDownload.Reset()
+        Dim task As New DownloadTask(0, 0, 0, "mp4", Serve("held-cancel.mp4", RandomBytes(5000)), String.Empty)
+        Dim notice As notificationFrm = Nothing
+        Try
+            Assert.True(WaitFor(Function() task._hasProgress))
+            OnUi(Sub()
+                     Dim notices As New NotificationManager
+                     notices.ShowNotification("name", "started", 10, 1, task)
+                     notice = OpenForm(Of notificationFrm)(Function(f) f.mMessage = "started")
+                     Click(notice.CancelButton)
+                 End Sub)
+        Finally
+            HeldDownload.Set()
+        End Try
+
+        Assert.True(WaitFor(Function() task._isDeleted))
+        Assert.False(task._isCompleted)
+        Assert.False(File.Exists(task._localPath))
+        Assert.False(notice.Visible)
+        Assert.Equal("Cancel", Messages.Langue(46))
+        Assert.Equal(Messages.Langue(46), notice.CancelButton.Text)
+    End Sub
+
 End Class
