@@ -20,7 +20,7 @@ Public Class BoxTypeCodes
     Private Shared _cmov As Integer = 1668116342
     Private Shared _stco As Integer = 1937007471
     Private Shared _stsz As Integer = 1937011578
-    Private Shared _co64 As Integer = 1129264692
+    Private Shared _co64 As Integer = 1668232756
     Private Shared _trak As Integer = 1953653099
     Private Shared _mdia As Integer = 1835297121
     Private Shared _minf As Integer = 1835626086

@@ -23,7 +23,7 @@ Public Class mp4Demuxer
     Private Shared CMOV_ATOM As Integer = &H636D6F76
     Private Shared STCO_ATOM As Integer = &H7374636F
     Private Shared STSZ_ATOM As Integer = &H7374737A
-    Private Shared CO64_ATOM As Integer = &H434F3634
+    Private Shared CO64_ATOM As Integer = &H636F3634
     Private Shared TRAK_ATOM As Integer = &H7472616B
     Private Shared MDIA_ATOM As Integer = &H6D646961
     Private Shared MINF_ATOM As Integer = &H6D696E66
@@ -162,7 +162,7 @@ Public Class mp4Demuxer
         ' 2 number_of_raw_data_blocks_in_frame 
         header = Write(header, 2, 0)
 
-        ' A write IOException is swallowed, and the conversion goes on with the next sample.
+        ' A write IOException is passed on, so the conversion fails instead of writing a short file.
         Try
             Dim [byte] As Byte() = New Byte(7) {}
 
@@ -176,7 +176,7 @@ Public Class mp4Demuxer
             inDos.Write([byte], 1, 7)
             inDos.Write(chunk, 0, chunk_len)
         Catch e As IOException
-
+            Throw
         End Try
     End Sub
 
@@ -201,7 +201,7 @@ Public Class mp4Demuxer
 
 
         Try
-            fis = New FileStream(input, FileMode.Open)
+            fis = New FileStream(input, FileMode.Open, FileAccess.Read)
             dis = New BinaryReader(fis)
             frameCounter = 0
 
@@ -295,10 +295,11 @@ Public Class mp4Demuxer
 
         Try
 
-            fis = New FileStream(input, FileMode.Open)
+            fis = New FileStream(input, FileMode.Open, FileAccess.Read)
             dis = New BinaryReader(fis)
 
-            bytesSkipped = 0
+            ' bytesSkipped counts from the start of the trak, preamble included, as audioTrakSize does.
+            bytesSkipped = ATOM_PREAMBLE_SIZE
             fis.Seek(audioTrakLocation + ATOM_PREAMBLE_SIZE, SeekOrigin.Begin)
             While bytesSkipped < audioTrakSize
                 dword = dis.ReadBytes(4)
@@ -343,6 +344,7 @@ Public Class mp4Demuxer
                         Array.Reverse(dword)
                     End If
                     y = BitConverter.ToInt32(dword, 0)
+                    bytesSkipped += ATOM_PREAMBLE_SIZE
                     ' A count that cannot fit in the bytes left stops the parsing before the
                     ' arrays are allocated.
                     If y < 0 OrElse y > (fis.Length - fis.Position) \ 12 Then
@@ -474,7 +476,7 @@ Public Class mp4Demuxer
                     Try
                         fsoutput = New FileStream(output, FileMode.Create)
                         dosoutput = New BinaryWriter(fsoutput)
-                        fis = New FileStream(input, FileMode.Open)
+                        fis = New FileStream(input, FileMode.Open, FileAccess.Read)
                         dis = New BinaryReader(fis)
 
                         '  the method below makes certain strong assumptions
@@ -567,7 +569,7 @@ Public Class mp4Demuxer
 
         Try
 
-            fis = New FileStream(input, FileMode.Open)
+            fis = New FileStream(input, FileMode.Open, FileAccess.Read)
             dis = New BinaryReader(fis)
 
             bytesReadTotal = 0
@@ -620,6 +622,9 @@ Public Class mp4Demuxer
                         isMoovFound = True
                     End If
                 End If
+
+                ' A size of 0 runs to the end of the file, and one below 8 cannot be skipped.
+                If todo < ATOM_PREAMBLE_SIZE Then Exit While
 
                 bytesReadTotal = bytesReadTotal _
                   + (todo - 8)

@@ -24,6 +24,24 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub Mp4DemuxerReadsATrakThatEndsTheFileAndStopsAtAnAtomRunningToTheEnd()
+        Dim mp4 As Byte() = File.ReadAllBytes(Path.Combine(DataDir, "aacaudio.mp4"))
+        ' Without udta, the last 98 bytes, the audio trak ends moov (839 bytes at 1725) and the file.
+        Dim trakLast As Byte() = mp4.Take(mp4.Length - 98).ToArray()
+        trakLast(1727) = CByte((839 - 98) >> 8)
+        trakLast(1728) = CByte((839 - 98) And &HFF)
+        ' A last atom of size 0 runs to the end of the file.
+        Dim sizeZeroLast As Byte() = mp4.Concat(New Byte() {0, 0, 0, 0, &H66, &H72, &H65, &H65}).ToArray()
+        For Each input As Byte() In {trakLast, sizeZeroLast}
+            File.WriteAllBytes(_output & ".mp4", input)
+            Dim conversion As Task(Of Integer) = Task.Run(Function() New mp4Demuxer().convert(_output & ".mp4", _output))
+            Assert.True(conversion.Wait(10000), "the conversion ends")
+            Assert.Equal(0, conversion.Result)
+            Assert.True(AdtsFrames(File.ReadAllBytes(_output)) > 10)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub FlvDemuxerWritesMp3AudioAsItIs()
         Dim extension As String = String.Empty
         Assert.Equal(0, New FlvDemuxer().convert(Path.Combine(DataDir, "mp3audio.flv"), _output, extension))
