@@ -30,7 +30,12 @@ Public Class PacketAssembler
             currentMemoryStream.Position = 0
 
             Dim DecompressedContent(LengthDecompressed - 1) As Byte
-            currentZipStream.Read(DecompressedContent, 0, LengthDecompressed)
+            Dim readTotal As Integer = 0
+            Dim readCount As Integer = 1
+            While readTotal < LengthDecompressed And readCount > 0
+                readCount = currentZipStream.Read(DecompressedContent, readTotal, LengthDecompressed - readTotal)
+                readTotal += readCount
+            End While
             currentZipStream.Dispose()
 
             currentMemoryStream.Dispose()
@@ -46,7 +51,7 @@ Public Class PacketAssembler
             If textPositionInArray >= textFileSize Then Exit Sub
             Dim byteStartFrom As Long = 0
             Dim byteEndFrom As Long = currentPacket.Data.Length
-            Dim dataAsString As String = System.Text.Encoding.UTF8.GetString(currentPacket.Data)
+            Dim dataAsString As String = System.Text.Encoding.ASCII.GetString(currentPacket.Data) 'one character a byte
             If dataAsString.Contains("Content-Encoding: gzip" & vbCrLf) = True Then
                 isTagStarted = True
                 byteStartFrom = dataAsString.IndexOf(vbCrLf & vbCrLf) + 4
