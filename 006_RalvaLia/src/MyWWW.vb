@@ -87,6 +87,7 @@ Public Class ConverterLocator
     Public Sub StartSearch()
         myDecoderManagerThread = New System.Threading.Thread(AddressOf searchConverter)
         myDecoderManagerThread.Name = "Decoder Search Thread" 'nazwa dla tego watku
+        myDecoderManagerThread.IsBackground = True
         myDecoderManagerThread.Start()
     End Sub
 
@@ -162,6 +163,7 @@ Public Class NotificationManager
 
     Public Sub ResetSlots()
         ReDim Me.mynotifications(currentCountOfNotifications)
+        currentCountOfNotifications = 0
     End Sub
 
     Public Sub DeactivateSlot(ByVal index As Integer)

@@ -99,7 +99,7 @@ Public Class notificationFrm
 
         Dim atime As DateTime = DateTime.Now()
         Dim o As Integer
-        o = (atime - befor).Seconds
+        o = Int((atime - befor).TotalSeconds)
         If o >= TimeAlive Then
             ' Stop the timer first so later ticks cannot release the slot a second time.
             AutoCloseTimer.Enabled = False

@@ -19,6 +19,17 @@ Public Class NoticeTests
     End Sub
 
     <Fact>
+    Public Sub ANoticeShownAfterResetSlotsOpens()
+        OnUi(Sub()
+                 Dim notices As New NotificationManager
+                 notices.ShowNotification("name", "before reset", 10, 5, Nothing)
+                 notices.ResetSlots()
+                 notices.ShowNotification("name", "after reset", 10, 5, Nothing)
+                 Assert.NotNull(OpenForm(Of notificationFrm)(Function(f) f.mMessage = "after reset"))
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheCancelButtonOfAStartNoticeCancelsTheRunningDownload()
         HeldDownload.Reset()
         Dim task As New DownloadTask(0, 0, 0, "mp4", Serve("held-cancel.mp4", RandomBytes(5000)), String.Empty)
