@@ -26,8 +26,8 @@ Public Class tagfrm
             Me.albumText.Text = theTag.Album
             Me.artistText.Text = theTag.Artist
             ' The combo item position is the genre number here and on save, so reordering items
-            ' changes what gets written.
-            If theTag.Genre <> 255 Then
+            ' changes what gets written. A number past the list (255: none) shows item 1.
+            If theTag.Genre < Me.genreText.Items.Count Then
                 Me.genreText.SelectedIndex = theTag.Genre
             Else
                 Me.genreText.SelectedIndex = 1
@@ -46,7 +46,8 @@ Public Class tagfrm
                 Me.genreText.SelectedIndex = 1
             End If
         Catch ex1 As Exception
-
+            MsgBox(ex1.Message.ToString())
+            Me.Close()
         End Try
 
     End Sub

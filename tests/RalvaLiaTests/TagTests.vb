@@ -30,6 +30,28 @@ Public Class TagTests
              End Sub)
     End Sub
 
+    Private Shared Function ShowTags(ByVal file As String, ByVal genre As String, ByVal year As UInteger) As tagfrm
+        Using mp3 As TagLib.File = TagLib.File.Create(file, "taglib/mp3", TagLib.ReadStyle.Average)
+            mp3.Tag.Genres = New String() {genre}
+            mp3.Tag.Year = year
+            mp3.Save()
+        End Using
+        Dim editor As tagfrm = Nothing
+        OnUi(Sub()
+                 editor = New tagfrm
+                 editor.filetoedit = file
+                 editor.Show()
+             End Sub)
+        Return editor
+    End Function
+
+    <Fact>
+    Public Sub TagfrmShowsGenresByTheirStandardNumberAndTheFieldsAfterAGenrePastItsList()
+        Dim file As String = Copy("tagged.mp3")
+        Assert.Equal("Chanson", ShowTags(file, "Chanson", 0).genreText.Text)
+        Assert.Equal("2001", ShowTags(file, "Goa", 2001).yearText.Text)
+    End Sub
+
     <Fact>
     Public Sub Id3TagReaderBuildsTheNameFromArtistAndTitleOrKeepsTheGivenOne()
         Dim reader As New Id3TagReader
