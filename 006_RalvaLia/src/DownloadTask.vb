@@ -35,6 +35,7 @@ Public Class DownloadTask
     Private WithEvents myConverter As avLib.converter
     Private _downloadId As String
     Public _hasProgress As Boolean = False
+    Private _hasCustomName As Boolean = False
 
     Public Sub New(ByVal totalBytes As Long, ByVal priority As Long, ByVal limit As Long, ByVal format As String, ByVal url As String, ByVal referrer As String, Optional ByVal convertToMp3 As Boolean = False, Optional ByVal customName As String = "")
         _convertToMp3 = convertToMp3
@@ -86,6 +87,7 @@ Public Class DownloadTask
             _downloadId = downloadId
         End If
         If customName.Length > 0 Then
+            _hasCustomName = True
             _targetName = customName & StringTable.ei(-2117262928) & format
         End If
     End Sub
@@ -118,7 +120,7 @@ Public Class DownloadTask
                     Try
                         Dim newExtension As String
                         Dim boxFixer As mp4Demuxer = New mp4Demuxer
-                        newExtension = String.Empty
+                        newExtension = "aac"
                         boxFixer.convert(_localPath, _localPath & StringTable.ei(-2117263293))
                         System.IO.File.Delete(_localPath)
                         System.IO.File.Move(_localPath & StringTable.ei(-2117263293), _localPath & StringTable.ei(-2117262928) & newExtension)
@@ -146,6 +148,9 @@ Public Class DownloadTask
                 _bytesDownloaded = _totalBytes
                 _statusText = StringTable.ei(-2117262951) & Trim(Str(Math.Round(_totalBytes / 1024 / 1024, 2))) & StringTable.ei(-2117262967)
             Catch ex As Exception
+                _hasError = True
+                _statusText = StringTable.ei(-2117262861)
+                Exit Sub
             End Try
             _isFinished = True
             _isCompleted = True
@@ -181,7 +186,7 @@ Public Class DownloadTask
             myDownloaderX.downloadFile(link, _localPath, downloadId)
             _downloadId = downloadId
             name = ToFileName(name)
-            If name.Length > 0 Then
+            If name.Length > 0 And Not _hasCustomName Then
                 _targetName = name & StringTable.ei(-2117262928) & _format
             End If
         End If
@@ -229,6 +234,7 @@ Public Class DownloadTask
             Dim info As System.IO.FileInfo = New System.IO.FileInfo(_localPath)
             _targetName = info.Name
         Catch ex As Exception
+            MsgBox(ex.Message.ToString())
         End Try
     End Sub
 
@@ -278,8 +284,9 @@ Public Class DownloadTask
             Dim originalPath As String
             Dim exists As Boolean = True
             originalPath = path
+            Dim extension As String = System.IO.Path.GetExtension(originalPath)
             While exists
-                path = originalPath.Substring(0, originalPath.Length - 4) & StringTable.ei(-2117262685) & counter.ToString() & StringTable.ei(-2117262677) & Right(originalPath, 3)
+                path = originalPath.Substring(0, originalPath.Length - extension.Length) & StringTable.ei(-2117262685) & counter.ToString() & StringTable.ei(-2117262677) & Mid(extension, 2)
                 counter = counter + 1
                 exists = System.IO.File.Exists(path)
             End While

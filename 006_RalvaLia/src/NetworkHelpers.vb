@@ -139,14 +139,14 @@ L0:
             Dim counter As Int32 = 0
             Dim originalPath As String
             originalPath = filePath
+            Dim extension As String = IO.Path.GetExtension(originalPath)
             ' Counting starts at 0 and stops at the first name not on disk. The original name is
             ' returned as is when it does not exist.
             While IO.File.Exists(filePath)
-                ' Assumes a dot plus a three-letter extension. It cuts the last 4 characters, then
-                ' appends the first table string, the counter, the second table string and the
-                ' last 3 characters. "clip.mp4" with counter 0 becomes "clip" + string + "0" +
-                ' string + "mp4". A path shorter than 4 characters throws.
-                filePath = originalPath.Substring(0, originalPath.Length - 4) & StringTable.ei(-2117262685) & counter.ToString & StringTable.ei(-2117262677) & Right(originalPath, 3)
+                ' It cuts the extension with its dot, then appends the first table string, the
+                ' counter, the second table string and the extension without its dot. "clip.mp4"
+                ' with counter 0 becomes "clip" + string + "0" + string + "mp4".
+                filePath = originalPath.Substring(0, originalPath.Length - extension.Length) & StringTable.ei(-2117262685) & counter.ToString & StringTable.ei(-2117262677) & Mid(extension, 2)
                 counter += 1
             End While
         End If

@@ -65,16 +65,17 @@ Public Class files
     End Sub
 
     ''' <summary>
-    ''' Assumes a three-letter extension. For example, if "song.mp3" exists, it tries
+    ''' For example, if "song.mp3" exists, it tries
     ''' "song(0).mp3", then "song(1).mp3", and so on until a name is free.
     ''' </summary>
     Public Function FindCorrectName(ByVal tempfile As String) As String
         If IO.File.Exists(tempfile) Then
             Dim cpt As Integer = 0
             Dim name As String = tempfile
+            Dim extension As String = IO.Path.GetExtension(name)
             Dim inc As Boolean = True
             While inc
-                tempfile = name.Substring(0, name.Length - 4) & "(" & cpt.ToString & ")." & Right(name, 3)
+                tempfile = name.Substring(0, name.Length - extension.Length) & "(" & cpt.ToString & ")." & Mid(extension, 2)
                 cpt = cpt + 1
                 inc = IO.File.Exists(tempfile)
             End While

@@ -40,6 +40,27 @@ Public Class DownloadTaskTests
         Assert.False(task._isCompleted)
     End Sub
 
+    <Fact>
+    Public Sub AFileThatCannotBeMovedToTheDataFolderEndsInErrorAndIsKept()
+        NetworkHelpers.DataFolder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"), "missing") & "/"
+        Dim task As New DownloadTask(0, 0, 0, "mp4", Serve("unmovable.mp4", RandomBytes(5000)), String.Empty)
+        Assert.True(WaitFor(Function() task._hasError OrElse task._isCompleted))
+
+        Assert.False(task._isCompleted)
+        Assert.Equal(StringTable.ei(-2117262861), task._statusText)
+        Assert.True(File.Exists(task._localPath))
+    End Sub
+
+    <Fact>
+    Public Sub AVideoPageTaskKeepsItsCustomNameOverThePageTitle()
+        Serve("clip-of-page.mp4", RandomBytes(5000))
+        Dim page As String = Serve("page.html", Text.Encoding.UTF8.GetBytes("<title>Page Title</title><a href=""clip-of-page.mp4"">"))
+        Dim task As New DownloadTask(0, 0, 0, "mp4", page & "?" & StringTable.ei(-2117259852), String.Empty, False, "custom")
+        Assert.True(WaitFor(Function() task._isCompleted))
+
+        Assert.Equal("custom" & StringTable.ei(-2117262928) & "mp4", task._targetName)
+    End Sub
+
     Private Shared Function BaseUrlOrStart() As String
         Serve("unused", New Byte() {})
         Return BaseUrl
