@@ -101,6 +101,9 @@ Public Class Videofiles
         Do While Me.finished = False
             System.Threading.Thread.Sleep(50)
             If DateDiff(DateInterval.Second, Me.lastTime, Date.Now) > DEFAULTTIMEOUT Then
+                Do While AddingPacket = True
+
+                Loop
                 fs.Close()
                 Me.finished = True
                 If writed + 102400 < fileSize Then
@@ -172,6 +175,9 @@ Public Class Videofiles
             AddingPacket = False
             Return
         End If
+        'sequence numbers wrap at 2^32: one far below the first has wrapped
+        Dim sequenceNumber As Long = inPacket.SequenceNumber
+        If sequenceNumber < FirstSeqReceive - 2147483648L Then sequenceNumber += 4294967296L
         If Me.writed = 0 Then
             Me.lastSeqReceive = inPacket.SequenceNumber
             Me.FirstSeqReceive = inPacket.SequenceNumber
@@ -194,15 +200,15 @@ Public Class Videofiles
             Me.br.Write(b, 0, a)
             Me.writed += inPacket.Data.Length - position
 
-        ElseIf inPacket.SequenceNumber >= FirstSeqReceive Then
+        ElseIf sequenceNumber >= FirstSeqReceive Then
             'adding new packet...different from old ones;
-            If inPacket.SequenceNumber > Me.lastSeqReceive Then
-                Me.lastSeqReceive = inPacket.SequenceNumber
+            If sequenceNumber > Me.lastSeqReceive Then
+                Me.lastSeqReceive = sequenceNumber
                 Me.writed = Me.writed + inPacket.Data.Length() - position
             Else
                 'so add larger packet or we are receiving the old missed packet;
-                Dim SeekToPosition As Long = Me.br.Seek(inPacket.SequenceNumber - FirstSeqReceive, IO.SeekOrigin.Begin)
-                SeekToPosition = Me.bread.BaseStream.Seek((inPacket.SequenceNumber - FirstSeqReceive), IO.SeekOrigin.Begin)
+                Dim SeekToPosition As Long = Me.br.Seek(sequenceNumber - FirstSeqReceive, IO.SeekOrigin.Begin)
+                SeekToPosition = Me.bread.BaseStream.Seek((sequenceNumber - FirstSeqReceive), IO.SeekOrigin.Begin)
                 'read the file at this position to check if it's the the same data;
                 'same data is already written so don't writed
                 'it's larger so write it;
@@ -231,7 +237,7 @@ Public Class Videofiles
                 Return
             End If
             'adding new packet...different from old ones;
-            Me.br.Seek(inPacket.SequenceNumber - FirstSeqReceive, IO.SeekOrigin.Begin)
+            Me.br.Seek(sequenceNumber - FirstSeqReceive, IO.SeekOrigin.Begin)
             Me.br.Write(inPacket.Data, position, inPacket.Data.Length - position)
         End If
 
@@ -262,7 +268,7 @@ Public Class Videofiles
                     typeFile = extVideoAudioType
                 ElseIf typeFile.ToLower = "mp4" Then
                     Dim extractClass As New mp4Demuxer
-                    Dim extVideoAudioType As String = ""
+                    Dim extVideoAudioType As String = "aac"
                     extractClass.convert(outFile, outFile & ".audio")
                     System.IO.File.Delete(outFile)
                     outFile = outFile & ".audio"
@@ -305,11 +311,9 @@ Public Class Videofiles
 
             tempFile = LeafFileName(tag.getFileTitle(Me.outFile, Me.fileTitle), Me.fileTitle)
 
-            If tempFile <> Me.fileTitle Then
-                tempFile = FindCorrectName(DEFAULTOUTPUT + tempFile)
-            End If
+            tempFile = FindCorrectName(DEFAULTOUTPUT + tempFile)
 
-            If tempFile <> Me.fileTitle Then
+            If tempFile <> Me.outFile Then
                 System.IO.File.Move(Me.outFile, tempFile)
             End If
             Me.outFile = tempFile
@@ -341,8 +345,9 @@ Public Class Videofiles
 
 
             Dim newString As String = tempfile
+            Dim extension As String = System.IO.Path.GetExtension(newString)
             Do While System.IO.File.Exists(tempfile) = True
-                tempfile = newString.Substring(0, newString.Length - 4) & "(" & cp.ToString & ")." & Right(newString, 3)
+                tempfile = newString.Substring(0, newString.Length - extension.Length) & "(" & cp.ToString & ")." & Mid(extension, 2)
                 cp = cp + 1
             Loop
 

@@ -49,7 +49,7 @@ Module functions
         On Error GoTo Err_rDownloadUrlSource
         Dim iLoop As Integer, iData As Integer, iFile As Integer
         Dim sBuffer As New Microsoft.VisualBasic.Compatibility.VB6.FixedLengthString(1024)
-        If LCase(Left(URL, Len("http://"))) <> "http://" Then
+        If LCase(Left(URL, Len("http://"))) <> "http://" And LCase(Left(URL, Len("https://"))) <> "https://" Then
             URL = "http://" & URL
         End If
         iFile = InternetOpen("VBURLSource", INTERNET_OPEN_TYPE_DIRECT, vbNullString, vbNullString, 0)
@@ -66,12 +66,14 @@ Module functions
                     pFid = InternetReadFile(iData, sBuffer.Value, 1024, iLoop)
                     rDownloadUrlSource = rDownloadUrlSource & Left(sBuffer.Value, iLoop)
                 Loop
+                pFid = InternetCloseHandle(iData)
                 pFid = InternetCloseHandle(iFile)
                 Exit Function
             End If
         End If
 Err_rDownloadUrlSource:
         rDownloadUrlSource = Nothing
+        If iData Then InternetCloseHandle(iData)
         If iFile Then InternetCloseHandle(iFile) 'make sure to close the handle so we don't waste resources!
     End Function
 
@@ -176,7 +178,7 @@ err_:   rGetString = ""
 
 #Region "if files already exists then change filename"
     ''' <summary>
-    ''' Treats the last four characters as a dot plus a three-letter extension. "clip.flv" becomes
+    ''' Keeps the extension after the counter. "clip.flv" becomes
     ''' "clip(0).flv", then "clip(1).flv", and so on. Each try is built from the original name, so
     ''' suffixes never pile up.
     ''' </summary>
@@ -184,8 +186,9 @@ err_:   rGetString = ""
         If System.IO.File.Exists(tempfile) = True Then
             Dim x = 0
             Dim f As String = tempfile
+            Dim extension As String = System.IO.Path.GetExtension(f)
             While System.IO.File.Exists(tempfile) = True
-                tempfile = f.Substring(0, f.Length - 4) & "(" & x.ToString & ")." & Microsoft.VisualBasic.Right(f, 3)
+                tempfile = f.Substring(0, f.Length - extension.Length) & "(" & x.ToString & ")." & Mid(extension, 2)
                 x += 1
             End While
         End If
