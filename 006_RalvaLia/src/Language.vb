@@ -12,16 +12,17 @@ Module Messages
         ' IndexOutOfRangeException. ReDim without Preserve also discards the previously loaded
         ' texts.
         ReDim Langue(95)
-        Dim file As System.IO.StreamReader = System.IO.File.OpenText(filename)
+        Using file As System.IO.StreamReader = System.IO.File.OpenText(filename)
 
-        Dim i As Integer = 0
+            Dim i As Integer = 0
 
-        While file.EndOfStream() = False
+            While file.EndOfStream() = False
 
-            Langue(i) = file.ReadLine
-            i = i + 1
+                Langue(i) = file.ReadLine
+                i = i + 1
 
-        End While
+            End While
+        End Using
 
     End Sub
 

@@ -97,6 +97,7 @@ Partial Public Class MainForm
                         editor = New tagfrm
                         editor.filetoedit = task._localPath
                         editor.ShowDialog()
+                        editor.Dispose()
                         Exit For
                     Catch ex As Exception
 

@@ -48,8 +48,8 @@ Public Class renamer
         Me.StatusLabel.Text = Messages.Langue(69) & myElem._statusText & myElem._speedText
 
         ' Displaing of the progress bar
-        Dim percent As String = CStr(Math.Round((myElem._bytesDownloaded / myElem._totalBytes) * 100, 2))
-        ' Rounded to two places, so 512 of 2048 bytes shows "25 %".
+        Dim percent As String = CStr(If(myElem._totalBytes > 0, Math.Round((myElem._bytesDownloaded / myElem._totalBytes) * 100, 2), 0))
+        ' Rounded to two places, so 512 of 2048 bytes shows "25 %"; an unknown total shows "0 %".
         Me.StatusLabel.Text = Me.StatusLabel.Text & " " & percent & " %"
 
     End Sub
@@ -62,16 +62,16 @@ Public Class renamer
         ' name changed.
         If myElem._isCompleted Then
             ' The extension test ignores case: with format "mp4", "clip.MP4" is kept as is, while
-            ' "clip" becomes "clip.mp4".
-            myExt = Microsoft.VisualBasic.Right(Me.NameTextBox.Text.ToLower, myElem._format.Length)
-            If myExt <> myElem._format.ToLower Then
+            ' "clip" and "clipmp4" get ".mp4".
+            myExt = Microsoft.VisualBasic.Right(Me.NameTextBox.Text.ToLower, myElem._format.Length + 1)
+            If myExt <> "." & myElem._format.ToLower Then
                 myElem.Rename(NetworkHelpers.StripNoiseTokens(Me.NameTextBox.Text & "." & myElem._format.ToLower))
             Else
                 myElem.Rename(NetworkHelpers.StripNoiseTokens(Me.NameTextBox.Text))
             End If
         Else
-            myExt2 = Microsoft.VisualBasic.Right(Me.NameTextBox.Text.ToLower, myElem._format.Length)
-            If myExt2 <> myElem._format.ToLower Then
+            myExt2 = Microsoft.VisualBasic.Right(Me.NameTextBox.Text.ToLower, myElem._format.Length + 1)
+            If myExt2 <> "." & myElem._format.ToLower Then
                 myElem._targetName = NetworkHelpers.StripNoiseTokens(Me.NameTextBox.Text & "." & myElem._format.ToLower)
             Else
                 myElem._targetName = NetworkHelpers.StripNoiseTokens(Me.NameTextBox.Text)
