@@ -2,8 +2,8 @@
 # Starts RalvaLia under Mono (building it first when needed), under Xvfb when there is no display.
 set -eu
 cd "$(dirname "$0")"
-[ -f 006_RalvaLia/src/bin/Debug/net48/RalvaLia.exe ] || dotnet build RalvaLia.slnx -nologo -v q -clp:ErrorsOnly
-cd 006_RalvaLia/src/bin/Debug/net48
+[ -f RalvaLia/bin/Debug/net48/RalvaLia.exe ] || dotnet build RalvaLia.slnx -nologo -v q -clp:ErrorsOnly
+cd RalvaLia/bin/Debug/net48
 # Mono's application data folder; without it the settings have nowhere to go.
 config="${XDG_CONFIG_HOME:-$HOME/.config}"
 mkdir -p "$config/RalvaLia"
