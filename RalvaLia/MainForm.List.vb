@@ -21,7 +21,7 @@ Partial Public Class MainForm
             Me.TableLayoutPanel4.RowStyles(3).Height = 0
             StripLabel1.Text = String.Empty
         Else
-            ' When ds is set, the bar is shown for any node and the caption is left as it was.
+            ' When a stream is loaded, the bar is shown for any node and the caption is left as it was.
             If AppState.CurrentDownloader.IsLoaded = True Then
                 Me.TableLayoutPanel4.RowStyles(3).Height = 26
             Else
@@ -59,16 +59,16 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TreeList.KeyDown
-        ' Delete goes through st(), the same as the delete button.
+        ' Delete removes the selected downloads, the same as the delete button.
         If (e.KeyCode = Keys.Delete) Then
 
-            st()
+            RemoveSelectedDownloads()
 
         End If
     End Sub
 
     Private Sub HandleRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateTimer.Tick
-        AppState.CurrentDownloader.du()
+        AppState.CurrentDownloader.RefreshState()
 
     End Sub
 
@@ -81,7 +81,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HandleToolbarRefresh(ByVal sender As Object, ByVal e As EventArgs) Handles Timer.Tick
-        su()
+        RefreshDownloadList()
 
     End Sub
 
@@ -120,11 +120,11 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HandleStartClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolbarButton1.Click
-        su()
+        RefreshDownloadList()
     End Sub
 
     Private Sub HandleSwitchClick(ByVal sender As Object, ByVal e As EventArgs) Handles TrayIcon.DoubleClick, MenuItem11.Click, MenuItem15.Click, ToolbarButton3.Click
-        sw()
+        SwitchWindow()
     End Sub
 
     Private Sub HandleEditClick(ByVal sender As Object, ByVal e As EventArgs) Handles TreeList.DoubleClick
@@ -132,6 +132,6 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HandleDeleteClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem8.Click
-        st()
+        RemoveSelectedDownloads()
     End Sub
 End Class

@@ -43,7 +43,7 @@ Partial Public Class MainForm
     Private Sub HandleManualUrlClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolbarButton6.Click
         Dim dialog As New ManualURL
         dialog.ShowDialog()
-        su()
+        RefreshDownloadList()
     End Sub
 
     ''' <summary>
@@ -126,7 +126,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Removes the selected downloads from the list; a running one is cancelled first.
     ''' </summary>
-    Private Sub st()
+    Private Sub RemoveSelectedDownloads()
         Dim selected As New List(Of DevExpress.XtraTreeList.Nodes.TreeListNode)
         For index As Integer = 0 To TreeList.Selection.Count - 1
             selected.Add(TreeList.Selection(index))
@@ -145,7 +145,7 @@ Partial Public Class MainForm
     ''' Refreshes the list from AppState.PendingItems, one node a task (Tag = its nonce), and shows
     ''' a notice when a task starts and when it completes.
     ''' </summary>
-    Private Sub su()
+    Private Sub RefreshDownloadList()
         For Each task As DownloadTask In AppState.PendingItems
             Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
             For Each candidate As DevExpress.XtraTreeList.Nodes.TreeListNode In TreeList.Nodes
@@ -169,7 +169,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Shows the window when it is hidden, and hides it to the tray when it is shown.
     ''' </summary>
-    Private Sub sw()
+    Private Sub SwitchWindow()
         If Me.Visible Then
             Me.Hide()
         Else

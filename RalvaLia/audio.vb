@@ -26,7 +26,7 @@ Public Class AudioEngine
     ''' Refreshes the player state: once the loaded stream has stopped, it is freed and IsLoaded
     ''' cleared.
     ''' </summary>
-    Public Sub du()
+    Public Sub RefreshState()
         If IsLoaded AndAlso Bass.BASS_ChannelIsActive(Stream) = BASSActive.BASS_ACTIVE_STOPPED Then
             Bass.BASS_StreamFree(Stream)
             IsLoaded = False
