@@ -102,7 +102,7 @@ Public Class DownloadTask
             errorCode = 1
         End If
         If errorCode = 0 Then
-            If NetworkHelpers.ModeFlag = 1 And (_format.ToLower() = StringTable.ei(-2117259671) Or _format.ToLower() = StringTable.ei(-2117259710)) Then
+            If NetworkHelpers.AudioOnly = 1 And (_format.ToLower() = StringTable.ei(-2117259671) Or _format.ToLower() = StringTable.ei(-2117259710)) Then
                 If _format.ToLower() = StringTable.ei(-2117259671) Then
                     Dim newExtension As String
                     Dim fixer As FlvDemuxer = New FlvDemuxer
@@ -133,7 +133,7 @@ Public Class DownloadTask
             End If
             Try
                 Dim newPath As String = GetUniquePath(NetworkHelpers.DataFolder & _targetName)
-                If NetworkHelpers.ModeFlag = 1 And _targetName.Contains(StringTable.ei(-2117262954)) Then
+                If NetworkHelpers.AudioOnly = 1 And _targetName.Contains(StringTable.ei(-2117262954)) Then
                     _targetName = _targetName.Replace(StringTable.ei(-2117262954), StringTable.ei(-2117260956))
                     _format = StringTable.ei(-2117261234)
                     newPath = GetUniquePath(NetworkHelpers.DataFolder & _targetName)

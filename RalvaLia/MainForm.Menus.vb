@@ -51,10 +51,10 @@ Partial Public Class MainForm
     ''' the mode is saved.
     ''' </summary>
     Private Sub HandleAudioOnlyClick(ByVal sender As Object, ByVal e As EventArgs) Handles ToolbarButton5.Click, MenuItem25.Click
-        Dim audioOnly As Boolean = sender.Checked
-        ToolbarButton5.Checked = audioOnly
-        MenuItem25.Checked = audioOnly
-        NetworkHelpers.ModeFlag = If(audioOnly, 1, 0)
+        Dim checked As Boolean = sender.Checked
+        ToolbarButton5.Checked = checked
+        MenuItem25.Checked = checked
+        NetworkHelpers.AudioOnly = If(checked, 1, 0)
         NetworkHelpers.SaveSettings()
     End Sub
 #End Region
@@ -97,7 +97,7 @@ Partial Public Class MainForm
         UpdateTimer.Enabled = False
         AppStorage.InitializePaths()
         mScanner = New Scanner
-        NetworkHelpers.CurrentState = New ItemList
+        NetworkHelpers.ParamList = New ItemList
         NetworkHelpers.Initialize()
         AppState.CurrentDownloader = New AudioEngine
         UpdateTimer.Enabled = True

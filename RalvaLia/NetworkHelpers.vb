@@ -22,10 +22,10 @@ Module NetworkHelpers
     ''' <summary>
     ''' Initial values; Initialize overwrites all three from the INI file.
     ''' </summary>
-    Public MaxItems As Long = 250
-    Public DelayMs As Long = 30
-    Public ModeFlag As Long = 0
-    Public CurrentState As ItemList
+    Public SizeLimit As Long = 250
+    Public DefaultTimeout As Long = 30
+    Public AudioOnly As Long = 0
+    Public ParamList As ItemList
     Public Loader As New ConverterLocator
 #Region " URL "
     Public Function ReadUrlText(ByVal url As String) As String
@@ -360,17 +360,17 @@ L0:
         ' Later code appends file names directly to DataFolder, so the separator is enforced here
         ' after either branch.
         EnsureTrailingSeparator()
-        Dim maxItemsText As String = AppStorage.ReadIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266085))
+        Dim sizeLimitText As String = AppStorage.ReadIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266085))
         ' Val returns 0 for non-numeric text, so a malformed entry gives 0, not the default.
-        If maxItemsText = String.Empty Then MaxItems = 250 Else MaxItems = Val(maxItemsText)
+        If sizeLimitText = String.Empty Then SizeLimit = 250 Else SizeLimit = Val(sizeLimitText)
         Dim valueText As String = AppStorage.ReadIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266101))
         ' A missing entry gives 15, not the field's initial 30.
-        If valueText = String.Empty Then DelayMs = 15 Else DelayMs = Val(valueText)
+        If valueText = String.Empty Then DefaultTimeout = 15 Else DefaultTimeout = Val(valueText)
         valueText = AppStorage.ReadIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117265760))
-        If valueText = String.Empty Then ModeFlag = 0 Else ModeFlag = Val(valueText)
+        If valueText = String.Empty Then AudioOnly = 0 Else AudioOnly = Val(valueText)
         ' Only a stored value of exactly 1 selects the checked state with image 3. Any other
         ' number gives the unchecked state with image 4.
-        If ModeFlag = 1 Then
+        If AudioOnly = 1 Then
             My.Forms.MainForm.ToolbarButton5.Checked = True
             My.Forms.MainForm.MenuItem25.Checked = True
             My.Forms.MainForm.ToolbarButton5.Image = My.Forms.MainForm.ImageList1.Images.Item(3)
@@ -405,9 +405,9 @@ L0:
     ''' </summary>
     Public Sub SaveSettings()
         AppStorage.WriteIniValue(StringTable.ei(-2117266049), StringTable.ei(-2117266068), DataFolder)
-        AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266085), MaxItems.ToString)
-        AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266101), DelayMs.ToString)
-        AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117265760), ModeFlag.ToString)
+        AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266085), SizeLimit.ToString)
+        AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266101), DefaultTimeout.ToString)
+        AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117265760), AudioOnly.ToString)
         AppStorage.WriteIniValue(StringTable.ei(-2117265776), StringTable.ei(-2117265766), AppState.SavePath)
     End Sub
     ''' <summary>

@@ -72,7 +72,7 @@ Public Class DownloadTaskTests
         Dim extension As String = String.Empty
         Dim expected As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Assert.Equal(0, New FlvDemuxer().convert(Path.Combine(DataDir, "mp3audio.flv"), expected, extension))
-        NetworkHelpers.ModeFlag = 1
+        NetworkHelpers.AudioOnly = 1
         Try
             Dim task As DownloadTask = Download("audio.flv", flv, StringTable.ei(-2117259671))
 
@@ -80,7 +80,7 @@ Public Class DownloadTaskTests
             Assert.Equal("mp3", task._format)
             Assert.Equal(File.ReadAllBytes(expected), File.ReadAllBytes(task._localPath))
         Finally
-            NetworkHelpers.ModeFlag = 0
+            NetworkHelpers.AudioOnly = 0
         End Try
     End Sub
 

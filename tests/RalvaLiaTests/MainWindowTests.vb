@@ -72,12 +72,12 @@ Public Class MainWindowTests
         OnUi(Sub()
                  _window.ToolbarButton5.Checked = False
                  _window.ToolbarButton5.PerformClick()
-                 Assert.Equal(1L, NetworkHelpers.ModeFlag)
+                 Assert.Equal(1L, NetworkHelpers.AudioOnly)
                  Assert.True(_window.MenuItem25.Checked)
                  Assert.Equal("1", stored())
 
                  _window.ToolbarButton5.PerformClick()
-                 Assert.Equal(0L, NetworkHelpers.ModeFlag)
+                 Assert.Equal(0L, NetworkHelpers.AudioOnly)
                  Assert.False(_window.MenuItem25.Checked)
                  Assert.Equal("0", stored())
              End Sub)

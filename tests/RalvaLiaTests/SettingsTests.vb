@@ -9,22 +9,22 @@ Public Class SettingsTests
     Public Sub InitializeReadsBackWhatSaveSettingsKeptAcrossARestart()
         OnUi(Sub()
                  Dim folder As String = NetworkHelpers.DataFolder
-                 NetworkHelpers.MaxItems = 123
-                 NetworkHelpers.DelayMs = 45
-                 NetworkHelpers.ModeFlag = 1
+                 NetworkHelpers.SizeLimit = 123
+                 NetworkHelpers.DefaultTimeout = 45
+                 NetworkHelpers.AudioOnly = 1
                  NetworkHelpers.SaveSettings()
-                 NetworkHelpers.MaxItems = 0
-                 NetworkHelpers.DelayMs = 0
-                 NetworkHelpers.ModeFlag = 0
+                 NetworkHelpers.SizeLimit = 0
+                 NetworkHelpers.DefaultTimeout = 0
+                 NetworkHelpers.AudioOnly = 0
 
                  NetworkHelpers.Initialize()
 
                  Assert.Equal(folder & StringTable.ei(-2117260317), NetworkHelpers.DataFolder)
-                 Assert.Equal(123L, NetworkHelpers.MaxItems)
-                 Assert.Equal(45L, NetworkHelpers.DelayMs)
-                 Assert.Equal(1L, NetworkHelpers.ModeFlag)
+                 Assert.Equal(123L, NetworkHelpers.SizeLimit)
+                 Assert.Equal(45L, NetworkHelpers.DefaultTimeout)
+                 Assert.Equal(1L, NetworkHelpers.AudioOnly)
                  Assert.True(Global.RalvaLia.My.Forms.MainForm.ToolbarButton5.Checked)
-                 NetworkHelpers.ModeFlag = 0
+                 NetworkHelpers.AudioOnly = 0
                  NetworkHelpers.SaveSettings()
              End Sub)
     End Sub
@@ -32,8 +32,8 @@ Public Class SettingsTests
     <Fact>
     Public Sub TheParametersDialogShowsTheValuesInForceAndOkKeepsThem()
         OnUi(Sub()
-                 NetworkHelpers.MaxItems = 300
-                 NetworkHelpers.DelayMs = 20
+                 NetworkHelpers.SizeLimit = 300
+                 NetworkHelpers.DefaultTimeout = 20
              End Sub)
         Dim shown As Decimal() = Nothing
         UseDialog(Of parameters)(Sub() Global.RalvaLia.My.Forms.MainForm.MenuItem9.PerformClick(),
