@@ -3,8 +3,8 @@
 ''' </summary>
 Module AppState
     Public PendingItems As New System.Collections.ArrayList
-    Public CurrentDownloader As AudioEngine
-    Public SavePath As String
-    Public IsBusy As Boolean = False
+    Public Player As AudioEngine
+    Public ConverterPath As String
+    Public HasConverter As Boolean = False
     Public MainWindow As MainForm
 End Module

@@ -1,8 +1,8 @@
 Module AppStorage
     Private rootdest As String
-    Public AppFolder, SettingsFolder As String
+    Public AppFolder, TempPath As String
     Private Declare Function GetDesktopWindow Lib "user32" Alias "GetDesktopWindow" () As Long
-    Public UseUserDataFolder As Boolean = True
+    Public ShowNotifications As Boolean = True
 
     ''' <summary>
     ''' Sets up the folders and returns the INI path; every INI call uses the path stored here, so
@@ -19,19 +19,18 @@ Module AppStorage
             AppFolder = my_root
             AppFolder = AppFolder & "RalvaLia"
             If Not DirectoryExists(AppFolder) Then MkDir(AppFolder)
-            SettingsFolder = AppFolder
-            If Not DirectoryExists(SettingsFolder) Then MkDir(SettingsFolder)
-            ' SettingsFolder becomes the temp subfolder of AppFolder, not the folder holding
-            ' Settings.ini.
-            SettingsFolder = SettingsFolder & "\temp"
-            If Not DirectoryExists(SettingsFolder) Then MkDir(SettingsFolder)
+            TempPath = AppFolder
+            If Not DirectoryExists(TempPath) Then MkDir(TempPath)
+            ' TempPath becomes the temp subfolder of AppFolder.
+            TempPath = TempPath & "\temp"
+            If Not DirectoryExists(TempPath) Then MkDir(TempPath)
             my_root = my_root & "RalvaLia"
             If Not DirectoryExists(my_root) Then MkDir(my_root)
             my_root = my_root & "\Settings.ini"
         Else
             AppFolder = System.Windows.Forms.Application.StartupPath
             If AppFolder.Substring(AppFolder.Length - 1, 1) <> "\" Then AppFolder &= "\"
-            SettingsFolder = AppFolder
+            TempPath = AppFolder
             my_root = System.Windows.Forms.Application.StartupPath & "\Bin\Settings.ini"
         End If
         rootdest = my_root

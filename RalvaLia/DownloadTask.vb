@@ -75,7 +75,7 @@ Public Class DownloadTask
         _workerThread = New System.Threading.Thread(AddressOf DownloadThread)
         _workerThread.Name = "Downloader Download Thread" 'nazwa dla tego watku
         _workerThread.Start()
-        _localPath = AppStorage.SettingsFolder & _targetName & StringTable.ei(-2117262928) & format
+        _localPath = AppStorage.TempPath & _targetName & StringTable.ei(-2117262928) & format
         _targetName = _targetName & StringTable.ei(-2117262928) & format
         If url.Contains(StringTable.ei(-2117259852)) Then
             myDownloaderX.getVideoLinkAsync(url)
@@ -171,7 +171,7 @@ Public Class DownloadTask
         Dim initResult As Long = 0
         initInfo = 0
         _statusText = StringTable.ei(-2117262905)
-        myConverter.init(AppState.SavePath, initResult, initInfo)
+        myConverter.init(AppState.ConverterPath, initResult, initInfo)
         myConverter.setMp3Parameters(128, StringTable.ei(-2117263053), 0, 0, 0, 0, 0, StringTable.ei(-2117263058), 128, StringTable.ei(-2117263076), StringTable.ei(-2117263103), 44100, 0)
         myConverter.toMP3(sourcePath, targetPath, 1)
         Try

@@ -22,7 +22,7 @@ Partial Public Class MainForm
             StripLabel1.Text = String.Empty
         Else
             ' When a stream is loaded, the bar is shown for any node and the caption is left as it was.
-            If AppState.CurrentDownloader.IsLoaded = True Then
+            If AppState.Player.IsLoaded = True Then
                 Me.TableLayoutPanel4.RowStyles(3).Height = 26
             Else
                 ' Nothing selected leaves the bar as it was.
@@ -68,7 +68,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub HandleRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateTimer.Tick
-        AppState.CurrentDownloader.RefreshState()
+        AppState.Player.RefreshState()
 
     End Sub
 

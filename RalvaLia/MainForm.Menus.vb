@@ -92,16 +92,16 @@ Partial Public Class MainForm
     ''' The start: sets up what the modules expect, in this order.
     ''' </summary>
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        ' The player refresh needs CurrentDownloader: it waits for the start, which may show the
+        ' The player refresh needs AppState.Player: it waits for the start, which may show the
         ' language dialog.
         UpdateTimer.Enabled = False
         AppStorage.InitializePaths()
         mScanner = New Scanner
         NetworkHelpers.ParamList = New ItemList
         NetworkHelpers.Initialize()
-        AppState.CurrentDownloader = New AudioEngine
+        AppState.Player = New AudioEngine
         UpdateTimer.Enabled = True
-        If AppState.IsBusy = False Then NetworkHelpers.Loader.StartSearch()
+        If AppState.HasConverter = False Then NetworkHelpers.Loader.StartSearch()
         TreeList.ContextMenuStrip = ContextMenu1
     End Sub
 

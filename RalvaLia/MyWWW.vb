@@ -13,11 +13,11 @@ Public Class ConverterLocator
             myConverter.unloadBass()
 
             If initResult > -1 Then
-                AppState.SavePath = filenameIn
-                AppState.IsBusy = True
+                AppState.ConverterPath = filenameIn
+                AppState.HasConverter = True
             Else
-                AppState.SavePath = String.Empty
-                AppState.IsBusy = False
+                AppState.ConverterPath = String.Empty
+                AppState.HasConverter = False
             End If
         End If
     End Sub
@@ -40,8 +40,8 @@ Public Class ConverterLocator
             myConverter.unloadBass()
 
             If initResult > -1 Then
-                AppState.SavePath = path
-                AppState.IsBusy = True
+                AppState.ConverterPath = path
+                AppState.HasConverter = True
             End If
         Else
             path = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) 'program files moze jest tutaj
@@ -52,15 +52,15 @@ Public Class ConverterLocator
             Dim directoryInfo As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(path)
             For Each fileInfo As System.IO.FileInfo In directoryInfo.GetFiles()
                 If fileInfo.Name.ToLower = "converter.exe" Then
-                    AppState.SavePath = fileInfo.FullName
-                    AppState.IsBusy = True
+                    AppState.ConverterPath = fileInfo.FullName
+                    AppState.HasConverter = True
                 End If
             Next
 
 
             For Each di As System.IO.DirectoryInfo In directoryInfo.GetDirectories()
                 searchConverterInner(di.FullName)
-                If AppState.IsBusy = True Then
+                If AppState.HasConverter = True Then
                     Exit For
                 End If
             Next
@@ -71,13 +71,13 @@ Public Class ConverterLocator
         Dim a1 As Long = 0
         Dim b1 As Long = 0
         myConverter = New avLib.converter
-        myConverter.init(AppState.SavePath, a1, b1)
+        myConverter.init(AppState.ConverterPath, a1, b1)
         myConverter.unloadBass()
 
         If a1 > -1 Then
             Try
-                IO.File.Copy(AppState.SavePath, AppStorage.AppFolder & "converter.exe", True)
-                AppState.SavePath = AppStorage.AppFolder & "converter.exe"
+                IO.File.Copy(AppState.ConverterPath, AppStorage.AppFolder & "converter.exe", True)
+                AppState.ConverterPath = AppStorage.AppFolder & "converter.exe"
             Catch ex As Exception
 
             End Try
@@ -96,12 +96,12 @@ Public Class ConverterLocator
             Dim directoryInfo As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(StringidirectoryPath)
             For Each fileInfo As System.IO.FileInfo In directoryInfo.GetFiles()
                 If fileInfo.Name.ToLower = "converter.exe" Then
-                    AppState.SavePath = fileInfo.FullName
-                    AppState.IsBusy = True
+                    AppState.ConverterPath = fileInfo.FullName
+                    AppState.HasConverter = True
                 End If
             Next
 
-            If AppState.IsBusy = True Then
+            If AppState.HasConverter = True Then
                 Exit Sub
             End If
 
@@ -111,7 +111,7 @@ Public Class ConverterLocator
                 searchConverterInner(directory.FullName)
             Next
 
-            If AppState.IsBusy = True Then
+            If AppState.HasConverter = True Then
                 Exit Sub
             End If
         Catch ex As Exception
@@ -172,7 +172,7 @@ Public Class NotificationManager
 
 
     Public Sub ShowNotification(ByVal Ptitle As String, ByVal PmMessage As String, ByVal PTimeAlive As Long, ByVal Pmode As Long, ByRef PtableElement As DownloadTask)
-        If AppStorage.UseUserDataFolder = False Then Exit Sub
+        If AppStorage.ShowNotifications = False Then Exit Sub
 
         'sprawdz czy jakies okno jest gdzies doallnie
         Dim doesAnyOBjectsAlive As Boolean = False

@@ -383,13 +383,13 @@ L0:
             My.Forms.MainForm.MenuItem25.Image = My.Forms.MainForm.ImageList1.Images.Item(4)
             My.Forms.MainForm.Text = StringTable.ei(-2117268883)
         End If
-        Dim savePath As String = AppStorage.ReadIniValue(StringTable.ei(-2117265776), StringTable.ei(-2117265766))
+        Dim converterPath As String = AppStorage.ReadIniValue(StringTable.ei(-2117265776), StringTable.ei(-2117265766))
         ' The path and converter file are applied only when a value is stored. The temporary
         ' locator is not kept.
-        If Not savePath = String.Empty Then
-            AppState.SavePath = savePath
+        If Not converterPath = String.Empty Then
+            AppState.ConverterPath = converterPath
             Dim locator As New ConverterLocator
-            locator.UseConverterFile(AppState.SavePath)
+            locator.UseConverterFile(AppState.ConverterPath)
             locator = Nothing
         End If
     End Sub
@@ -408,7 +408,7 @@ L0:
         AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266085), SizeLimit.ToString)
         AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117266101), DefaultTimeout.ToString)
         AppStorage.WriteIniValue(StringTable.ei(-2117266090), StringTable.ei(-2117265760), AudioOnly.ToString)
-        AppStorage.WriteIniValue(StringTable.ei(-2117265776), StringTable.ei(-2117265766), AppState.SavePath)
+        AppStorage.WriteIniValue(StringTable.ei(-2117265776), StringTable.ei(-2117265766), AppState.ConverterPath)
     End Sub
     ''' <summary>
     ''' Keeps each character of text that appears in allowed, in the original order and including
