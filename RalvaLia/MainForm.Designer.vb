@@ -270,7 +270,7 @@ Partial Public Class MainForm
         '
         'DropDownButton1
         '
-        Me.DropDownButton1.Image = CType(ImageResources.GetBitmap11(), System.Drawing.Image)
+        Me.DropDownButton1.Image = Global.RalvaLia.My.Resources.Resources.book
         Me.DropDownButton1.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.DropDownButton1.Name = StringTable.ei(-2117257070)
         Me.DropDownButton1.Size = New System.Drawing.Size(102, 51)
@@ -279,7 +279,7 @@ Partial Public Class MainForm
         '
         'ToolbarButton1
         '
-        Me.ToolbarButton1.Image = CType(ImageResources.GetBitmap16(), System.Drawing.Image)
+        Me.ToolbarButton1.Image = Global.RalvaLia.My.Resources.Resources.page_white_database
         Me.ToolbarButton1.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolbarButton1.Name = StringTable.ei(-2117256978)
         Me.ToolbarButton1.Size = New System.Drawing.Size(80, 51)
@@ -316,7 +316,7 @@ Partial Public Class MainForm
         'ToolbarButton4
         '
         Me.ToolbarButton4.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ToolbarButton4.Image = CType(ImageResources.GetBitmap13(), System.Drawing.Image)
+        Me.ToolbarButton4.Image = Global.RalvaLia.My.Resources.Resources.page_white_gear
         Me.ToolbarButton4.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.ToolbarButton4.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolbarButton4.Name = StringTable.ei(-2117256820)
@@ -356,7 +356,7 @@ Partial Public Class MainForm
         'ToolbarButton7
         '
         Me.ToolbarButton7.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ToolbarButton7.Image = CType(ImageResources.GetBitmap09(), System.Drawing.Image)
+        Me.ToolbarButton7.Image = Global.RalvaLia.My.Resources.Resources.home
         Me.ToolbarButton7.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.ToolbarButton7.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolbarButton7.Name = StringTable.ei(-2117256668)
@@ -418,7 +418,7 @@ Partial Public Class MainForm
         '
         'MainMenu
         '
-        Me.MainMenu.BackgroundImage = CType(ImageResources.GetBitmap07(), System.Drawing.Image)
+        Me.MainMenu.BackgroundImage = Global.RalvaLia.My.Resources.Resources.lightbulb
         Me.MainMenu.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.MainMenu.Dock = System.Windows.Forms.DockStyle.Fill
         Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem2, Me.MenuItem16, Me.MenuItem3, Me.MenuItem4})

@@ -186,7 +186,7 @@ Partial Class parameters
         '
         'LogoPictureBox
         '
-        Me.LogoPictureBox.BackgroundImage = ImageResources.GetBitmap02()
+        Me.LogoPictureBox.BackgroundImage = Global.RalvaLia.My.Resources.Resources.Pencil
         Me.LogoPictureBox.Location = New System.Drawing.Point(9, 10)
         Me.LogoPictureBox.Name = "LogoPictureBox"
         Me.LogoPictureBox.Size = New System.Drawing.Size(26, 25)

@@ -43,7 +43,7 @@ Partial Class notificationFrm
         'IconBox
         '
         Me.IconBox.BackColor = System.Drawing.Color.Transparent
-        Me.IconBox.Image = ImageResources.GetBitmap04()
+        Me.IconBox.Image = Global.RalvaLia.My.Resources.Resources.setup
         Me.IconBox.Location = New System.Drawing.Point(37, 5)
         Me.IconBox.Name = "PictureBox1"
         Me.IconBox.Size = New System.Drawing.Size(49, 50)
@@ -151,7 +151,7 @@ Partial Class notificationFrm
         'AdPictureBox
         '
         Me.AdPictureBox.BackColor = System.Drawing.Color.Transparent
-        Me.AdPictureBox.BackgroundImage = ImageResources.GetBitmap02()
+        Me.AdPictureBox.BackgroundImage = Global.RalvaLia.My.Resources.Resources.Pencil
         Me.AdPictureBox.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.AdPictureBox.Cursor = System.Windows.Forms.Cursors.Hand
         Me.AdPictureBox.Location = New System.Drawing.Point(359, 4)
