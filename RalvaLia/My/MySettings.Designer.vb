@@ -44,3 +44,18 @@ Namespace My
         End Property
     End Class
 End Namespace
+
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.RalvaLia.My.MySettings
+            Get
+                Return My.MySettings.Default
+            End Get
+        End Property
+
+    End Module
+
+End Namespace
