@@ -1,5 +1,5 @@
 Module AppStorage
-    Private rootdest As String
+    Private iniPath As String
     Public AppFolder, TempPath As String
     Private Declare Function GetDesktopWindow Lib "user32" Alias "GetDesktopWindow" () As Long
     Public ShowNotifications As Boolean = True
@@ -33,12 +33,12 @@ Module AppStorage
             TempPath = AppFolder
             my_root = System.Windows.Forms.Application.StartupPath & "\Bin\Settings.ini"
         End If
-        rootdest = my_root
+        iniPath = my_root
         Return my_root
     End Function
 
     Public Sub DeleteIniFile()
-        Kill(rootdest)
+        Kill(iniPath)
     End Sub
 
     Public Function DirectoryExists(ByVal path As String) As Boolean
@@ -55,8 +55,8 @@ Module AppStorage
         On Error GoTo 0
     End Function
 
-    Public Function RunShellCommand(ByVal section As String, ByVal key As String, ByVal value As String) As Long
-        Return ShellExecute(0, "EDIT", section, String.Empty, key, 1)
+    Public Function RunShellCommand(ByVal file As String, ByVal directory As String, ByVal value As String) As Long
+        Return ShellExecute(0, "EDIT", file, String.Empty, directory, 1)
     End Function
 
     Public Function ReadIniValue(ByVal section As String, ByVal key As String) As String
@@ -67,7 +67,7 @@ Module AppStorage
             Dim RetStr As New System.Text.StringBuilder(32768)
 
             ' The empty default makes a missing section or key read back as an empty string.
-            nCount = GetPrivateProfileString(section, key, sData, RetStr, 32768, rootdest)
+            nCount = GetPrivateProfileString(section, key, sData, RetStr, 32768, iniPath)
 
             Return RetStr.ToString()
         Catch
@@ -75,13 +75,13 @@ Module AppStorage
         End Try
     End Function
     Public Function WriteIniValue(ByVal section As String, ByVal key As String, ByVal value As String) As Object
-        WriteIniValue = WritePrivateProfileString(section, key, value, rootdest)
+        WriteIniValue = WritePrivateProfileString(section, key, value, iniPath)
     End Function
     Public Function DeleteIniKey(ByVal section As String, ByVal key As String) As Object
         Dim value As String
         value = Nothing
         ' Passing Nothing as the value makes the API remove the key instead of writing it.
-        DeleteIniKey = WritePrivateProfileString(section, key, value, rootdest)
+        DeleteIniKey = WritePrivateProfileString(section, key, value, iniPath)
     End Function
 
     Public Function ReadIniSectionNames() As System.Collections.ArrayList
@@ -94,7 +94,7 @@ Module AppStorage
         Temp = New Byte(32768) {}
         Dim i0 As Integer = 0
         Try
-            DWord = GetPrivateProfileSectionNames(Temp, 32768, rootdest)
+            DWord = GetPrivateProfileSectionNames(Temp, 32768, iniPath)
         Catch
             Return chi
         End Try

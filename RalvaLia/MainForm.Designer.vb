@@ -5,7 +5,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Enabled with a 1000 ms interval, so Tick runs about once a second.
     ''' </summary>
-    Friend WithEvents Timer As System.Windows.Forms.Timer
+    Friend WithEvents ListTimer As System.Windows.Forms.Timer
     Friend WithEvents DropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents ToolbarButton1 As System.Windows.Forms.ToolStripButton
     Friend WithEvents Separator2 As System.Windows.Forms.ToolStripSeparator
@@ -116,7 +116,7 @@ Partial Public Class MainForm
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
         Dim resources As New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
-        Me.Timer = New System.Windows.Forms.Timer(Me._components)
+        Me.ListTimer = New System.Windows.Forms.Timer(Me._components)
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.DropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.ToolbarButton1 = New System.Windows.Forms.ToolStripButton()
@@ -252,10 +252,10 @@ Partial Public Class MainForm
         Me.Panel8.SuspendLayout()
         Me.SuspendLayout()
         '
-        'Timer
+        'ListTimer
         '
-        Me.Timer.Enabled = True
-        Me.Timer.Interval = 1000
+        Me.ListTimer.Enabled = True
+        Me.ListTimer.Interval = 1000
         '
         'ToolStrip1
         '

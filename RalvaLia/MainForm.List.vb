@@ -80,7 +80,7 @@ Partial Public Class MainForm
     Private Sub HandleNodeChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTreeList.NodeChangedEventArgs) Handles TreeList.NodeChanged
     End Sub
 
-    Private Sub HandleToolbarRefresh(ByVal sender As Object, ByVal e As EventArgs) Handles Timer.Tick
+    Private Sub HandleListRefresh(ByVal sender As Object, ByVal e As EventArgs) Handles ListTimer.Tick
         RefreshDownloadList()
 
     End Sub

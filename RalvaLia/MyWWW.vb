@@ -68,13 +68,13 @@ Public Class ConverterLocator
         End If
 
         'zczytaj czy istnieje sprawdz czy dziala
-        Dim a1 As Long = 0
-        Dim b1 As Long = 0
+        Dim checkResult As Long = 0
+        Dim checkInfo As Long = 0
         myConverter = New avLib.converter
-        myConverter.init(AppState.ConverterPath, a1, b1)
+        myConverter.init(AppState.ConverterPath, checkResult, checkInfo)
         myConverter.unloadBass()
 
-        If a1 > -1 Then
+        If checkResult > -1 Then
             Try
                 IO.File.Copy(AppState.ConverterPath, AppStorage.AppFolder & "converter.exe", True)
                 AppState.ConverterPath = AppStorage.AppFolder & "converter.exe"
@@ -91,9 +91,9 @@ Public Class ConverterLocator
         myDecoderManagerThread.Start()
     End Sub
 
-    Private Sub searchConverterInner(ByVal StringidirectoryPath As String)
+    Private Sub searchConverterInner(ByVal directoryPath As String)
         Try
-            Dim directoryInfo As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(StringidirectoryPath)
+            Dim directoryInfo As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(directoryPath)
             For Each fileInfo As System.IO.FileInfo In directoryInfo.GetFiles()
                 If fileInfo.Name.ToLower = "converter.exe" Then
                     AppState.ConverterPath = fileInfo.FullName

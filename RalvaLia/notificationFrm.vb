@@ -125,7 +125,7 @@ Public Class notificationFrm
         End Try
     End Sub
 
-    Private Sub DeleteLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FolderLabel.Click
+    Private Sub FolderLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FolderLabel.Click
         Try
 
             Dim fi As New System.IO.FileInfo(Me.MessageLabel.Text)
@@ -137,7 +137,7 @@ Public Class notificationFrm
         End Try
     End Sub
 
-    Private Sub FolderLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteLabel.Click
+    Private Sub DeleteLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteLabel.Click
         Try
             Dim fi As New System.IO.FileInfo(Me.MessageLabel.Text)
             fi.Delete()

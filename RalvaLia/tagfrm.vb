@@ -12,14 +12,14 @@ Public Class tagfrm
         InitializeComponent()
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub tagfrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             theTag.Link(filetoedit)
 
-            Dim tagIsV2 As Boolean
-            tagIsV2 = theTag.HasV1Tag
-            If tagIsV2 = False Then
-                tagIsV2 = theTag.HasV2Tag
+            Dim hasTag As Boolean
+            hasTag = theTag.HasV1Tag
+            If hasTag = False Then
+                hasTag = theTag.HasV2Tag
             End If
 
             Me.titleText.Text = theTag.Title
