@@ -24,9 +24,9 @@ namespace MassDownloaderLib {
         /// _DMassDownloaderEvents.downloadEvents: uid, status, byteTotal, byteWritten, Bps. The
         /// null check drops calls that reach a sink whose delegate is not set yet.
         /// </summary>
-        public void downloadEvents(string a, int b, int c, int d, float e) {
+        public void downloadEvents(string uid, int status, int byteTotal, int byteWritten, float Bps) {
             if ((this.m_downloadEventsDelegate != null)) {
-                this.m_downloadEventsDelegate(a, b, c, d, e);
+                this.m_downloadEventsDelegate(uid, status, byteTotal, byteWritten, Bps);
             }
         }
 

@@ -183,7 +183,7 @@ namespace StreamLinkLib {
     [ComSourceInterfacesAttribute(typeof(_DStreamLinkEvents))]
     [GuidAttribute("793F60CF-86C5-4A98-B87D-AF7C3F6F82AA")]
     [ComImportAttribute()]
-    [TypeLibTypeAttribute(((System.Int16)(34)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
     public class StreamLinkClass : _DStreamLink, StreamLink, _DStreamLinkEvents_Event {
         
         /// <summary>
@@ -236,14 +236,14 @@ namespace StreamLinkLib {
     /// <summary>
     /// _DStreamLink
     /// </summary>
-    [InterfaceTypeAttribute(((System.Int16)(2)))]
-    [TypeLibTypeAttribute(((System.Int16)(4096)))]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
     [GuidAttribute("FD6324E6-EC6D-4629-8685-89B379BE5EFE")]
     [ComImportAttribute()]
     public interface _DStreamLink {
         
         /// <summary>
-        /// Dispatch-only interface (InterfaceType 2), so calls go by these dispatch ids, not by
+        /// Dispatch-only interface, so calls go by these dispatch ids, not by
         /// vtable order.
         /// </summary>
         [DispIdAttribute(-552)]
@@ -281,8 +281,8 @@ namespace StreamLinkLib {
     /// <summary>
     /// _DStreamLinkEvents
     /// </summary>
-    [InterfaceTypeAttribute(((System.Int16)(2)))]
-    [TypeLibTypeAttribute(((System.Int16)(4096)))]
+    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable)]
     [GuidAttribute("4F9B1A14-5DAC-4CCE-8C28-E89DC0C2B148")]
     [ComImportAttribute()]
     public interface _DStreamLinkEvents {

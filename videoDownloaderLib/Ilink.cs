@@ -4,11 +4,11 @@ namespace videoDownloaderLib
     using System.Runtime.InteropServices;
     
     /// <summary>
-    /// Dual (0x40), non-extensible (0x80) and dispatchable (0x1000). No InterfaceType is given, so
+    /// Dual, non-extensible and dispatchable. No InterfaceType is given, so
     /// calls go through the vtable and member order must match the native layout. Reordering
     /// members would misroute every call.
     /// </summary>
-    [ComImport, TypeLibType((short)(0x40 | 0x80 | 0x1000)), Guid("043AD67C-2029-41BF-A681-26C97202224E")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDispatchable), Guid("043AD67C-2029-41BF-A681-26C97202224E")]
     public interface Ilink
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1)]

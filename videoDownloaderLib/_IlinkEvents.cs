@@ -4,11 +4,11 @@ namespace videoDownloaderLib
     using System.Runtime.InteropServices;
     
     /// <summary>
-    /// This is a pure dispatch interface (InterfaceType 2), so the component raises these events by
+    /// This is a pure dispatch interface, so the component raises these events by
     /// DispId, not by position. Each DispId must match the component's, and member order here does
     /// not matter.
     /// </summary>
-    [ComImport, TypeLibType((short)0x1000), Guid("D0720F0F-35C5-42E2-B173-2360BC36532F"), InterfaceType((short)2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable), Guid("D0720F0F-35C5-42E2-B173-2360BC36532F"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _IlinkEvents
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1)]

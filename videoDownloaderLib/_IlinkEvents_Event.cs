@@ -5,7 +5,7 @@ namespace videoDownloaderLib
     /// <summary>
     /// The .NET events of _IlinkEvents; on a COM object they are served by the event provider.
     /// </summary>
-    [ComEventInterface(typeof(_IlinkEvents), typeof(_IlinkEvents_EventProvider)), TypeLibType((short)0x10), ComVisible(false)]
+    [ComEventInterface(typeof(_IlinkEvents), typeof(_IlinkEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface _IlinkEvents_Event
     {
         event _IlinkEvents_onLinkRetrievedEventHandler onLinkRetrieved;

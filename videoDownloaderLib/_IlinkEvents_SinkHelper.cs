@@ -3,10 +3,10 @@ namespace videoDownloaderLib
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// Hidden (0x10) with no class interface. The provider advises one instance per subscribed
+    /// Hidden, with no class interface. The provider advises one instance per subscribed
     /// handler and sets only one of its three delegates.
     /// </summary>
-    [TypeLibType((short)0x10), ClassInterface((short)0)]
+    [TypeLibType(TypeLibTypeFlags.FHidden), ClassInterface(ClassInterfaceType.None)]
     public sealed class _IlinkEvents_SinkHelper : _IlinkEvents
     {
         /// <summary>

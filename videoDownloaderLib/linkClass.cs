@@ -5,10 +5,10 @@ namespace videoDownloaderLib
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// Creatable coclass (0x2). ComSourceInterfaces lists its event interfaces as null-separated
+    /// Creatable coclass. ComSourceInterfaces lists its event interfaces as null-separated
     /// names ending in a double null.
     /// </summary>
-    [ComImport, TypeLibType((short)0x2), ComSourceInterfaces("videoDownloaderLib._IlinkEvents\0\0"), Guid("5A5B84F8-C42E-4AF1-A928-2EA13723214A"), ClassInterface((short)0)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfaces("videoDownloaderLib._IlinkEvents\0\0"), Guid("5A5B84F8-C42E-4AF1-A928-2EA13723214A"), ClassInterface(ClassInterfaceType.None)]
     public class linkClass : Ilink, link, _IlinkEvents_Event
     {
         /// <summary>
