@@ -11,7 +11,7 @@ Partial Public Class About
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         ' Recipient comes from the label text, so editing that text changes the address; subject
         ' and body stay empty.
-        Dim ret As Long = AppStorage.RunShellCommand("mailto:" & LinkLabel2.Text & "?subject=" & "" & "&body=" & "", String.Empty, String.Empty)
+        AppStorage.RunShellCommand("mailto:" & LinkLabel2.Text & "?subject=" & "" & "&body=" & "", String.Empty, String.Empty)
     End Sub
 
     Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

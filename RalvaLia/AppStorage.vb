@@ -63,11 +63,10 @@ Module AppStorage
         Dim sData As String = String.Empty
 
         Try
-            Dim nCount As Integer
             Dim RetStr As New System.Text.StringBuilder(32768)
 
             ' The empty default makes a missing section or key read back as an empty string.
-            nCount = GetPrivateProfileString(section, key, sData, RetStr, 32768, iniPath)
+            GetPrivateProfileString(section, key, sData, RetStr, 32768, iniPath)
 
             Return RetStr.ToString()
         Catch
@@ -78,10 +77,8 @@ Module AppStorage
         WriteIniValue = WritePrivateProfileString(section, key, value, iniPath)
     End Function
     Public Function DeleteIniKey(ByVal section As String, ByVal key As String) As Object
-        Dim value As String
-        value = Nothing
         ' Passing Nothing as the value makes the API remove the key instead of writing it.
-        DeleteIniKey = WritePrivateProfileString(section, key, value, iniPath)
+        DeleteIniKey = WritePrivateProfileString(section, key, Nothing, iniPath)
     End Function
 
     Public Function ReadIniSectionNames() As System.Collections.ArrayList

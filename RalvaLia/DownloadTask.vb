@@ -206,7 +206,7 @@ Public Class DownloadTask
         _speed = CLng(speed)
         Dim currentSpeed As Double = _speed
         _speedText = StringTable.ei(-2117262987) & Math.Round(currentSpeed, 0).ToString() & StringTable.ei(-2117262978)
-        If totalSize = 2147483647.0 Then
+        If totalSize = Integer.MaxValue Then
             _statusText = Math.Round(_bytesDownloaded / 1024 / 1024, 2).ToString() & StringTable.ei(-2117263005)
         Else
             _statusText = Math.Round(_bytesDownloaded / 1024 / 1024, 2).ToString() & StringTable.ei(-2117263012) & Math.Round(totalSize / 1024 / 1024, 2).ToString() & StringTable.ei(-2117262967)
@@ -295,8 +295,6 @@ Public Class DownloadTask
     End Function
 
     Public Function GetSizeText() As String
-        Dim sizeText As Object = String.Empty
-        sizeText = Math.Round(_totalBytes / 1024 / 1024, 2) & StringTable.ei(-2117262967)
-        Return CStr(sizeText)
+        Return Math.Round(_totalBytes / 1024 / 1024, 2) & StringTable.ei(-2117262967)
     End Function
 End Class

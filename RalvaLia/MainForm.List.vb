@@ -29,9 +29,7 @@ Partial Public Class MainForm
                 If TreeList.Selection.Count = 0 Then Return
                 For i As Integer = 0 To AppState.PendingItems.Count - 1
                     Dim current As DownloadTask = CType(AppState.PendingItems(i), DownloadTask)
-                    ' CObj on both sides makes this a runtime value comparison of the two nonces,
-                    ' not a reference check.
-                    If CObj(current._nonce) = CObj(node.Tag) Then
+                    If current._nonce = node.Tag Then
                         Try
                             If (current._isCompleted = True) Then
                                 ' Only the last three characters, lowercased, are checked. A path
@@ -92,7 +90,7 @@ Partial Public Class MainForm
                 Dim task As DownloadTask = CType(AppState.PendingItems(index), DownloadTask)
                 ' Only a completed task whose format matches this table string gets the modal tag
                 ' editor.
-                If (CObj(task._nonce) = CObj(TreeList.Selection(0).Tag) And task._isCompleted = True And task._format = StringTable.ei(-2117261234)) Then
+                If (task._nonce = TreeList.Selection(0).Tag And task._isCompleted = True And task._format = StringTable.ei(-2117261234)) Then
                     Try
                         editor = New tagfrm
                         editor.filetoedit = task._localPath

@@ -118,7 +118,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function TaskOf(ByVal node As DevExpress.XtraTreeList.Nodes.TreeListNode) As DownloadTask
         For Each task As DownloadTask In AppState.PendingItems
-            If CObj(task._nonce) = CObj(node.Tag) Then Return task
+            If task._nonce = node.Tag Then Return task
         Next
         Return Nothing
     End Function
@@ -149,7 +149,7 @@ Partial Public Class MainForm
         For Each task As DownloadTask In AppState.PendingItems
             Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = Nothing
             For Each candidate As DevExpress.XtraTreeList.Nodes.TreeListNode In TreeList.Nodes
-                If CObj(candidate.Tag) = CObj(task._nonce) Then node = candidate
+                If candidate.Tag = task._nonce Then node = candidate
             Next
             If node Is Nothing Then
                 node = TreeList.AppendNode(Nothing, Nothing)

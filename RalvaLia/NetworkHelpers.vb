@@ -131,8 +131,7 @@ L0:
     ''' Uses local time, not UTC.
     ''' </summary>
     Public Function GetTimestamp() As String
-        Dim stamp As String = DateTime.Now.ToString(StringTable.ei(-2117264445))
-        Return stamp
+        Return DateTime.Now.ToString(StringTable.ei(-2117264445))
     End Function
     Public Function MakeUniquePath(ByVal filePath As String) As String
         If IO.File.Exists(filePath) Then

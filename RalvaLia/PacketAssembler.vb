@@ -21,11 +21,11 @@ Public Class PacketAssembler
             Dim currentZipStream As System.IO.Compression.GZipStream = _
                 New System.IO.Compression.GZipStream(currentMemoryStream, System.IO.Compression.CompressionMode.Decompress)
 
-            Dim IgnoredFirst4BytesFlag As Byte() = New Byte(3) {}
+            Dim sizeBytes As Byte() = New Byte(3) {}
             currentMemoryStream.Position = currentMemoryStream.Length - 5
-            currentMemoryStream.Read(IgnoredFirst4BytesFlag, 0, 4)
+            currentMemoryStream.Read(sizeBytes, 0, 4)
 
-            Dim LengthDecompressed As Integer = BitConverter.ToInt32(IgnoredFirst4BytesFlag, 0)
+            Dim LengthDecompressed As Integer = BitConverter.ToInt32(sizeBytes, 0)
 
             currentMemoryStream.Position = 0
 

@@ -6,7 +6,7 @@ Public Class AudioEngine
     Private Stream As Integer
     Private Length As Long = 0
 
-    Public Volume As Double = 0.0D
+    Public Volume As Double = 0.0
     Private stream_thread As Thread
 
     Public FilePath As String

@@ -94,7 +94,7 @@ Public Class mp4Demuxer
         Dim temp As Long
         ' This is 32 one-bits. Shifting it right by 32 - length leaves "length" ones, for example
         ' &H1FFF for 13.
-        temp = 4294967295
+        temp = UInteger.MaxValue
         temp >>= 32 - length  'Keeps the "length" least significant bits
         x = x << length Or (value And temp)
         Write = x
@@ -581,7 +581,7 @@ Public Class mp4Demuxer
                 If BitConverter.IsLittleEndian Then
                     Array.Reverse(dword)
                 End If
-                Dim todo As Integer = BitConverter.ToInt32(dword, 0)
+                Dim atomSize As Integer = BitConverter.ToInt32(dword, 0)
 
                 dword = dis.ReadBytes(4)
 
@@ -613,24 +613,24 @@ Public Class mp4Demuxer
                         ' bytesReadTotal has already passed this atom's preamble, so subtracting 8
                         ' gives the atom's start.
                         mdatLocation = bytesReadTotal - ATOM_PREAMBLE_SIZE
-                        mdatSize = todo
+                        mdatSize = atomSize
                     End If
                     If currentAtom = MOOV_ATOM Then
                         theMPEG4AudioAtomFound = True
                         moovLocation = bytesReadTotal - ATOM_PREAMBLE_SIZE
-                        moovSize = todo
+                        moovSize = atomSize
                         isMoovFound = True
                     End If
                 End If
 
                 ' A size of 0 runs to the end of the file, and one below 8 cannot be skipped.
-                If todo < ATOM_PREAMBLE_SIZE Then Exit While
+                If atomSize < ATOM_PREAMBLE_SIZE Then Exit While
 
                 bytesReadTotal = bytesReadTotal _
-                  + (todo - 8)
+                  + (atomSize - ATOM_PREAMBLE_SIZE)
 
                 'skip rest of the atom
-                fis.Seek(todo - 8, SeekOrigin.Current)
+                fis.Seek(atomSize - ATOM_PREAMBLE_SIZE, SeekOrigin.Current)
             End While
 
             dis.Close()

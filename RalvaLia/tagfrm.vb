@@ -57,7 +57,7 @@ Public Class tagfrm
         theTag.Title = Me.titleText.Text
         theTag.Album = Me.albumText.Text
         theTag.Artist = Me.artistText.Text
-        theTag.Genre = CInt(Me.genreText.SelectedIndex)
+        theTag.Genre = Me.genreText.SelectedIndex
         ' Val reads leading digits: "3/12" gives 3; non-numeric text gives 0.
         theTag.Track = Val(Me.TrackText.Text)
         theTag.Year = Me.yearText.Text

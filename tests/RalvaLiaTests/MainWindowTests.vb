@@ -14,7 +14,7 @@ Public Class MainWindowTests
 
     Private Function NodeOf(ByVal task As DownloadTask) As TreeListNode
         For Each node As TreeListNode In _window.TreeList.Nodes
-            If CObj(node.Tag) = CObj(task._nonce) Then Return node
+            If node.Tag = task._nonce Then Return node
         Next
         Return Nothing
     End Function
