@@ -1,13 +1,26 @@
 Imports System.IO
 
 ''' <summary>
-''' Extracts the audio of an FLV file. The header flags tell whether audio is present (4; 1 is
-''' video), and the tags follow, each typed 8 (audio), 9 (video) or 18 (script data), as in
-''' DefaultValues. MP3 audio is written as it is; AAC audio gets a 7-byte ADTS header on each frame.
+''' Extracts the audio of an FLV file. The header flags tell whether audio is present
+''' (FLV_HEADER_AUDIO; FLV_HEADER_VIDEO is video), and the tags follow, each typed TAG_AUDIO,
+''' TAG_VIDEO or TAG_SCRIPT_DATA. MP3 audio is written as it is; AAC audio gets a 7-byte ADTS header
+''' on each frame.
 ''' </summary>
 Public Class FlvDemuxer
-    Private Const FLV_HEADER_AUDIO As Integer = 4
-    Private Const TAG_AUDIO As Integer = 8
+    Private Shared _flag1 As Boolean
+    Private Shared _flag2 As Boolean
+    Private Shared _count1 As Integer
+    Private Shared _count2 As Integer
+    Private Shared _count3 As Integer
+    Private Shared FLV_HEADER_VIDEO As Integer = 1
+    Private Shared FLV_HEADER_AUDIO As Integer = 4
+    Private Shared TAG_SCRIPT_DATA As Integer = 18
+    Private Shared TAG_AUDIO As Integer = 8
+    Private Shared TAG_VIDEO As Integer = 9
+    ''' <summary>
+    ''' Only _defaultTitle is reachable from other classes. It starts as String.Empty.
+    ''' </summary>
+    Friend Shared _defaultTitle As String = String.Empty
     Private Const TAG_HEADER_SIZE As Integer = 11
     Private Const SOUND_FORMAT_MP3 As Integer = 2
     Private Const SOUND_FORMAT_AAC As Integer = 10
