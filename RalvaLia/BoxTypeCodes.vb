@@ -28,14 +28,14 @@ Public Class BoxTypeCodes
     Private Shared _stsc As Integer = 1937011555
     Private Shared _headerSize As Integer = 8
 
-    Friend Shared _isFound As Boolean = False
-    Friend Shared Counter01 As Integer = 0
-    Friend Shared Counter02 As Integer = 0
-    Friend Shared Counter03 As Integer = 0
-    Friend Shared Counter04 As Integer = 0
-    Friend Shared Counter05 As Integer = 0
-    Friend Shared Counter06 As Integer = 0
-    Friend Shared Counter07 As Integer = 0
-    Friend Shared Counter08 As Integer = 0
+    Friend Shared _isMoovFound As Boolean = False
+    Friend Shared _mdatLocation As Integer = 0
+    Friend Shared _mdatSize As Integer = 0
+    Friend Shared _moovLocation As Integer = 0
+    Friend Shared _moovSize As Integer = 0
+    Friend Shared _audioTrakLocation As Integer = 0
+    Friend Shared _audioTrakSize As Integer = 0
+    Friend Shared _sampleCount As Integer = 0
+    Friend Shared _samplesPerChunk As Integer = 0
 
 End Class
