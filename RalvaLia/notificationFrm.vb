@@ -95,12 +95,12 @@ Public Class notificationFrm
                 AdPictureBox.Visible = True
         End Select
     End Sub
-    Private Sub clock(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoCloseTimer.Tick
+    Private Sub AutoCloseTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoCloseTimer.Tick
 
         Dim atime As DateTime = DateTime.Now()
-        Dim o As Integer
-        o = Int((atime - befor).TotalSeconds)
-        If o >= TimeAlive Then
+        Dim elapsedSeconds As Integer
+        elapsedSeconds = Int((atime - befor).TotalSeconds)
+        If elapsedSeconds >= TimeAlive Then
             ' Stop the timer first so later ticks cannot release the slot a second time.
             AutoCloseTimer.Enabled = False
             noti.DeactivateSlot(index)
