@@ -89,7 +89,7 @@ Partial Public Class MainForm
     Private _finishedNotices As New List(Of String)
 
     ''' <summary>
-    ''' The start: sets up what the modules expect, in this order.
+    ''' Sets up what the modules expect, in this order.
     ''' </summary>
     Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ' The player refresh needs AppState.Player: it waits for the start, which may show the
