@@ -339,14 +339,14 @@ L0:
         Return result
     End Function
     Public Sub Initialize()
-        Dim ofile As String
+        Dim languageName As String
         ' Keeps showing the dialog until the INI value is non-empty. The dialog must store that
         ' value, or this loop never ends.
         Do
-            ofile = AppStorage.ReadIniValue(StringTable.ei(-2117261824), StringTable.ei(-2117261707))
-            If ofile = String.Empty Then My.Forms.FirstLanguage.ShowDialog() Else Exit Do
+            languageName = AppStorage.ReadIniValue(StringTable.ei(-2117261824), StringTable.ei(-2117261707))
+            If languageName = String.Empty Then My.Forms.FirstLanguage.ShowDialog() Else Exit Do
         Loop
-        Messages.LoadLangue(ofile)
+        Messages.LoadLangue(languageName)
         Messages.setUILang()
         DataFolder = AppStorage.ReadIniValue(StringTable.ei(-2117266049), StringTable.ei(-2117266068))
         ' An empty or no-longer-existing folder falls back to the default folder under Documents,
